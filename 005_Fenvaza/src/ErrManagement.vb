@@ -1,0 +1,3 @@
+Module ErrManagement
+    Public Err As String
+End Module

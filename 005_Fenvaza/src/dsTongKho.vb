@@ -1,0 +1,7 @@
+Partial Class dsTongKho
+
+    Partial Public Class tblTong_KhoDataTable
+
+    End Class
+
+End Class
