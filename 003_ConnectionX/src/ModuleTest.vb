@@ -14,6 +14,8 @@ Module ModuleTest
         kq = getda.GetScalar
         If kq Is Nothing Then
             Console.WriteLine("nothing")
+        Else
+            Console.WriteLine(kq)
         End If
         Console.ReadLine()
 

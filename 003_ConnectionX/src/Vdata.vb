@@ -12,6 +12,28 @@ Public Class Vdata
 
 #Region "Properties"
 
+    ''' <summary>
+    ''' Makes the command, adapter and builder of the connection's type (MySQL, or OleDb for Access/Excel files).
+    ''' </summary>
+    Public Sub New(ByVal connectx As ConnectionX)
+        ReDim _sql(99)
+        If connectx.GetTypeDB = "mysql" Then
+            cmdx = New MySql.Data.MySqlClient.MySqlCommand("", connectx.conx)
+            adapx = New MySql.Data.MySqlClient.MySqlDataAdapter(cmdx)
+            dtbuilderx = New MySql.Data.MySqlClient.MySqlCommandBuilder(adapx)
+        Else
+            cmdx = New System.Data.OleDb.OleDbCommand("", connectx.conx)
+            adapx = New System.Data.OleDb.OleDbDataAdapter(cmdx)
+            dtbuilderx = New System.Data.OleDb.OleDbCommandBuilder(adapx)
+        End If
+    End Sub
+
+    Default Public ReadOnly Property Item(ByVal Index As Integer) As String
+        Get
+            Return _sql(Index)
+        End Get
+    End Property
+
     Public Property sql(Optional ByVal Index As Integer = 0) As String
         Get
             Return _sql(Index)

@@ -3,7 +3,6 @@ Imports ConnectionX
 Public Class ConfigTest
     Inherits Config
     Private _typoOfdb As String
-    Private conxx As ConnectionX.ConnectionX
     Public Sub New(typeofdb As String)
         MyBase.New(typeofdb)
         _typoOfdb = typeofdb
@@ -46,7 +45,7 @@ Public Class ConfigTest
         End If
     End Sub
     Private Sub CodeToConect(code As String)
-        conxx = New ConnectionX.ConnectionX(_typoOfdb, 3306, False, False, "")
+        conx = New ConnectionX.ConnectionX(_typoOfdb, 3306, False, False, "")
         If (_typoOfdb = "mysql") Then
             Dim dCode As Dictionary(Of String, String) = New Dictionary(Of String, String)
             Dim arrCode() As String = Split(MakeCodeOut(code, 18), "@")
@@ -54,22 +53,22 @@ Public Class ConfigTest
             dCode.Add("user", arrCode(0))
             dCode.Add("name", arrCode(1))
             dCode.Add("pass", arrCode(3))
-            conxx.dbhost = dCode("host")
-            conxx.dbname = dCode("name")
-            conxx.dbuser = dCode("user")
-            conxx.dbpass = dCode("pass")
+            conx.dbhost = dCode("host")
+            conx.dbname = dCode("name")
+            conx.dbuser = dCode("user")
+            conx.dbpass = dCode("pass")
         ElseIf (_typoOfdb = "oledb") Then
-            conxx.dbpass = "DB_PASSWORD_PLACEHOLDER"
+            conx.dbpass = "DB_PASSWORD_PLACEHOLDER"
             If (code(0) = "/" Or code(0) = "\") Then
-                conxx.dbname = path & code
+                conx.dbname = path & code
             Else
-                conxx.dbname = code
+                conx.dbname = code
             End If
         End If
-        conxx.DoConnect(False)
+        conx.DoConnect(False)
         _doneCon = True
     End Sub
     Public Sub CloseConnect()
-        conxx.CloseConnection()
+        conx.CloseConnection()
     End Sub
 End Class
