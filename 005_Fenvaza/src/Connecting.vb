@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Imports MySql.Data.MySqlClient
 
 Module Connecting
     Private dbFile As New IO.FileInfo(My.Application.Info.DirectoryPath + "\config.bin")
@@ -8,16 +9,36 @@ Module Connecting
     Public dtSet As New DataSet
     Public dcset As New DataSet
     Public _onlyOneConnect As Integer = 0
-    Public typeOfConnect As String = "oledb"
-    Public con As New OleDbConnection
-    Public cmd As New OleDb.OleDbCommand
-    Public cmd1 As New OleDb.OleDbCommand
-    Public cmd2 As New OleDb.OleDbCommand
-    Public dtreader As OleDb.OleDbDataReader
-    Public adapter1 As New OleDb.OleDbDataAdapter
-    Public adapter2 As New OleDb.OleDbDataAdapter
-    Public cmdbuider1 As New OleDb.OleDbCommandBuilder(adapter1)
-    Public cmdbuider2 As New OleDb.OleDbCommandBuilder(adapter2)
+    ''' <summary>The kind of database this program works on: "typeOfConnect" of the program's .config, "oledb" if it names none.</summary>
+    Public typeOfConnect As String = If(Configuration.ConfigurationManager.AppSettings("typeOfConnect"), "oledb")
+    ' The shared connection objects are MySQL ones when the configuration says "mysql" (NewCommands), OleDb otherwise.
+    Public con As Object = New OleDbConnection
+    Public cmd As Object = New OleDb.OleDbCommand
+    Public cmd1 As Object = New OleDb.OleDbCommand
+    Public cmd2 As Object = New OleDb.OleDbCommand
+    Public dtreader As Object
+    Public adapter1 As Object = New OleDb.OleDbDataAdapter
+    Public adapter2 As Object = New OleDb.OleDbDataAdapter
+    Public cmdbuider1 As Object = New OleDb.OleDbCommandBuilder(adapter1)
+    Public cmdbuider2 As Object = New OleDb.OleDbCommandBuilder(adapter2)
+
+    ''' <summary>
+    ''' Makes new shared commands, adapters and builders of the configuration's kind; with
+    ''' newConnection also the connection and cmd.
+    ''' </summary>
+    Public Sub NewCommands(Optional ByVal newConnection As Boolean = False)
+        If db.typeDB = "mysql" Then
+            If newConnection Then con = New MySqlConnection : cmd = New MySqlCommand
+            cmd1 = New MySqlCommand : cmd2 = New MySqlCommand
+            adapter1 = New MySqlDataAdapter : adapter2 = New MySqlDataAdapter
+            cmdbuider1 = New MySqlCommandBuilder(adapter1) : cmdbuider2 = New MySqlCommandBuilder(adapter2)
+        Else
+            If newConnection Then con = New OleDbConnection : cmd = New OleDb.OleDbCommand
+            cmd1 = New OleDb.OleDbCommand : cmd2 = New OleDb.OleDbCommand
+            adapter1 = New OleDb.OleDbDataAdapter : adapter2 = New OleDb.OleDbDataAdapter
+            cmdbuider1 = New OleDb.OleDbCommandBuilder(adapter1) : cmdbuider2 = New OleDb.OleDbCommandBuilder(adapter2)
+        End If
+    End Sub
 
     Public Sub connect()
         If dbFile.Exists Then
@@ -26,7 +47,7 @@ Module Connecting
             Try
                 db = df.Deserialize(fs)
                 fs.Close()
-                If db.typeDB = "mysql" Then
+                If db.typeDB <> typeOfConnect Then
                     db = New Confik()
                 End If
             Catch
@@ -35,6 +56,18 @@ Module Connecting
             End Try
         Else
             db = New Confik()
+        End If
+
+        If db.typeDB = "mysql" Then
+            ' A code that does not connect sends the start to AddCode.
+            NewCommands(True)
+            con.ConnectionString = db.StringMySQL()
+            Try
+                con.Open()
+            Catch
+                Loading.errCon = True
+            End Try
+            Exit Sub
         End If
 
         Dim adbeValue As String = ""

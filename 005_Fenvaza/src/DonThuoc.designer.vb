@@ -157,11 +157,11 @@ Partial Class DonThuoc
         Me.fail0 = New System.Windows.Forms.PictureBox
         Me.ok0 = New System.Windows.Forms.PictureBox
         Me.btnImport = New System.Windows.Forms.Button
-        Me.DGV2 = New Fenvaza.SafeDataDridView
+        Me.DGV2 = New Global.Fenvaza.SafeDataDridView
         Me.tick2 = New System.Windows.Forms.DataGridViewCheckBoxColumn
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.sttx = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.DGV = New Fenvaza.SafeDataDridView
+        Me.DGV = New Global.Fenvaza.SafeDataDridView
         Me.tick = New System.Windows.Forms.DataGridViewCheckBoxColumn
         Me.tenbenh = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.phuhop = New System.Windows.Forms.DataGridViewTextBoxColumn

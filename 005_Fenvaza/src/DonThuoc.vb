@@ -22,8 +22,8 @@ Partial Public Class DonThuoc
     Friend WithEvents phuhop As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents stt As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Label8 As System.Windows.Forms.Label
-    Friend WithEvents DGV As Fenvaza.SafeDataDridView
-    Friend WithEvents DGV2 As Fenvaza.SafeDataDridView
+    Friend WithEvents DGV As Global.Fenvaza.SafeDataDridView
+    Friend WithEvents DGV2 As Global.Fenvaza.SafeDataDridView
 
     Private mode As String
 

@@ -31,7 +31,7 @@ Partial Class DsKhachHang
         Me.timkiem = New System.Windows.Forms.TextBox()
         Me.khachList = New System.Windows.Forms.ListBox()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
-        Me.GroupByGrid1 = New Fenvaza.GroupByGridxx()
+        Me.GroupByGrid1 = New Global.Fenvaza.GroupByGridxx()
         Me.ngayban = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.hoadonID = New System.Windows.Forms.DataGridViewLinkColumn()
         Me.ten_hluong = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -217,7 +217,7 @@ Partial Class DsKhachHang
     Friend WithEvents timkiem As System.Windows.Forms.TextBox
     Friend WithEvents khachList As System.Windows.Forms.ListBox
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
-    Friend WithEvents GroupByGrid1 As Fenvaza.GroupByGridxx
+    Friend WithEvents GroupByGrid1 As Global.Fenvaza.GroupByGridxx
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents ngayban As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -663,15 +663,10 @@ Public Class Fenvaza
             ' Timer3_Tick then switches to the long interval.
             Timer3.Interval = 500
 
-            ' Shared OLE DB commands and adapters are rebuilt, each command builder bound to its
+            ' Shared commands and adapters are rebuilt, each command builder bound to its
             ' new adapter. Clearing db.extended makes the loader check extensions again for the
             ' new database.
-            cmd1 = New OleDb.OleDbCommand
-            cmd2 = New OleDb.OleDbCommand
-            adapter1 = New OleDb.OleDbDataAdapter
-            adapter2 = New OleDb.OleDbDataAdapter
-            cmdbuider1 = New OleDb.OleDbCommandBuilder(adapter1)
-            cmdbuider2 = New OleDb.OleDbCommandBuilder(adapter2)
+            NewCommands()
             db.extended = False
             
             Dim loader As Loading = New Loading

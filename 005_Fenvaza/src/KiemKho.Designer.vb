@@ -51,7 +51,7 @@ Partial Class KiemKho
         Me.TabPage4 = New System.Windows.Forms.TabPage
         Me.Label4 = New System.Windows.Forms.Label
         Me.btnKiem4 = New System.Windows.Forms.Button
-        Me.DV = New Fenvaza.SafeDataDridView
+        Me.DV = New Global.Fenvaza.SafeDataDridView
         Me.tennhom = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.mathuoc = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ten_hluong = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -566,5 +566,5 @@ Partial Class KiemKho
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents noExp As System.Windows.Forms.CheckBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents DV As Fenvaza.SafeDataDridView
+    Friend WithEvents DV As Global.Fenvaza.SafeDataDridView
 End Class

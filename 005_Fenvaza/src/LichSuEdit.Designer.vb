@@ -30,7 +30,7 @@ Partial Class LichSuEdit
         Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(LichSuEdit))
-        Me.DGVe = New Fenvaza.SafeDataDridView()
+        Me.DGVe = New Global.Fenvaza.SafeDataDridView()
         Me.date_change = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.code = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ten = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -43,14 +43,14 @@ Partial Class LichSuEdit
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.TabPage2 = New System.Windows.Forms.TabPage()
-        Me.DGVx = New Fenvaza.SafeDataDridView()
+        Me.DGVx = New Global.Fenvaza.SafeDataDridView()
         Me.date_change_x = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.code_x = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ten_x = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.solo_x = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.user_do_x = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.TabPage3 = New System.Windows.Forms.TabPage()
-        Me.DGVgroup = New Fenvaza.SafeDataDridView()
+        Me.DGVgroup = New Global.Fenvaza.SafeDataDridView()
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -586,8 +586,8 @@ Partial Class LichSuEdit
     Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents cmbLoc As System.Windows.Forms.ComboBox
-    Friend WithEvents DGVe As Fenvaza.SafeDataDridView
-    Friend WithEvents DGVx As Fenvaza.SafeDataDridView
-    Friend WithEvents DGVgroup As Fenvaza.SafeDataDridView
+    Friend WithEvents DGVe As Global.Fenvaza.SafeDataDridView
+    Friend WithEvents DGVx As Global.Fenvaza.SafeDataDridView
+    Friend WithEvents DGVgroup As Global.Fenvaza.SafeDataDridView
     Friend WithEvents lbLoc As System.Windows.Forms.Label
 End Class

@@ -28,7 +28,7 @@ Partial Class XemTheoDon
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.GroupByGrid1 = New Fenvaza.GroupByGrid()
+        Me.GroupByGrid1 = New Global.Fenvaza.GroupByGridxx()
         Me.hoadonID = New System.Windows.Forms.DataGridViewLinkColumn()
         Me.ten_hluong = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.slban = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -157,7 +157,7 @@ Partial Class XemTheoDon
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents GroupByGrid1 As Fenvaza.GroupByGrid
+    Friend WithEvents GroupByGrid1 As Global.Fenvaza.GroupByGridxx
     Friend WithEvents hoadonID As System.Windows.Forms.DataGridViewLinkColumn
     Friend WithEvents ten_hluong As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents slban As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -30,7 +30,7 @@ Partial Class XemTheoDonLS
         Dim DataGridViewCellStyle20 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.GroupByGridx1 = New Fenvaza.GroupByGridx()
+        Me.GroupByGridx1 = New Global.Fenvaza.GroupByGridxx()
         Me.stt = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ngayban = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.hoadonID = New System.Windows.Forms.DataGridViewLinkColumn()
@@ -196,7 +196,7 @@ Partial Class XemTheoDonLS
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents GroupByGridx1 As Fenvaza.GroupByGridx
+    Friend WithEvents GroupByGridx1 As Global.Fenvaza.GroupByGridxx
     Friend WithEvents stt As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ngayban As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents hoadonID As System.Windows.Forms.DataGridViewLinkColumn

@@ -432,7 +432,7 @@ tao_thuoc:
 
 #Region " fired when click on other menuKho item "
 
-    Dim runXoa As Boolean = False, runChuyen As Boolean = False
+    Friend runXoa As Boolean = False
 
 #Region " Menu Nhom Thuoc "
 
@@ -461,5 +461,5 @@ tao_thuoc:
     End Sub
 #End Region
     Dim listThuocXoa As New List(Of String)
-    Dim themlo As String = "", luu_selected_note As String = "0", tactive As Boolean = True
+    Dim themlo As String = ""
 End Class

@@ -131,7 +131,7 @@ Partial Class frmNhapKho
         Me.Label35 = New System.Windows.Forms.Label()
         Me.btnMoveAll = New System.Windows.Forms.Button()
         Me.treeNhomThuoc = New System.Windows.Forms.TreeView()
-        Me.dgvDSthuoc = New Fenvaza.SafeDataDridView()
+        Me.dgvDSthuoc = New Global.Fenvaza.SafeDataDridView()
         Me.chon = New System.Windows.Forms.DataGridViewCheckBoxColumn()
         Me.mathuoc = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ten_hluong = New System.Windows.Forms.DataGridViewTextBoxColumn()

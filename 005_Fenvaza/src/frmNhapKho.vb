@@ -27,7 +27,7 @@ Partial Public Class frmNhapKho
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents dgvDSthuoc As Fenvaza.SafeDataDridView
+    Friend WithEvents dgvDSthuoc As Global.Fenvaza.SafeDataDridView
     Friend WithEvents TimerX As System.Windows.Forms.Timer
     Friend WithEvents Label37 As System.Windows.Forms.Label
     Friend WithEvents txtMadonnhap As System.Windows.Forms.TextBox
@@ -53,13 +53,13 @@ Partial Public Class frmNhapKho
     ''' </summary>
     Private Shared xnhom As String
     Private luu_dtview_filter As String
-    Private luu_selected_note As String
+    Private luu_selected_note As String = "0"
     Private Shared ghitam_sl As Integer
     Private tstop As Boolean
     Private Shared underLim As Long
     Private Shared autoRefresh As Boolean
     Private Shared check_autoRefresh As Boolean
-    Private tactive As Boolean
+    Private tactive As Boolean = True
     ''' <summary>
     ''' Code running on this thread must not touch the form's controls directly. Windows Forms
     ''' allows control access only from the thread that created the handle, so updates from here

@@ -1,0 +1,4 @@
+Public Class BCDoanhSo
+    Friend Sub commissionLoadDoanhSo()
+    End Sub
+End Class
