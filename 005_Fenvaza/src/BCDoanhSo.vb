@@ -1,4 +1,5 @@
 Public Class BCDoanhSo
+    Inherits Form
     Friend Sub commissionLoadDoanhSo()
     End Sub
 End Class

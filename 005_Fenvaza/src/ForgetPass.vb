@@ -1,7 +1,7 @@
 Public Class ForgetPass
     Friend Shared mail As SendMail.SendEmail
     Private Sub ForgetPass_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        fLogin.Show()
+        Fenvaza.fLogin.Show()
         mail = Nothing
     End Sub
     

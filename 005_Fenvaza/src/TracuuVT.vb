@@ -1,4 +1,5 @@
 Public Class TracuuVT
+    Inherits Form
     Friend Sub commissionTracuuVT(ByVal all As Boolean)
     End Sub
     Friend Sub commissionTraLS()

@@ -153,7 +153,7 @@ Public Class frmDulieuOffline
         Dim pos As Integer = pathNewDBx.LastIndexOf("\")
         Dim pathNewDB As String = pathNewDBx.Substring(0, pos + 1)
 
-        pathNewDB = pathNewDB & "mnp_imported." & Hour(Now) & "." & Minute(Now) & "." & Second(Now) & "." & Day(Now) & "." & Month(Now) & "." & Year(Now) & ".data"
+        pathNewDB = pathNewDB & "mnp_imported." & Hour(Now) & "." & Minute(Now) & "." & Second(Now) & "." & DateAndTime.Day(Now) & "." & Month(Now) & "." & Year(Now) & ".data"
         Try
             System.IO.File.Copy(pathOldDBx, pathNewDB, True)
         Catch ex As Exception

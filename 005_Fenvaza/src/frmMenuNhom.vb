@@ -79,7 +79,7 @@ Public Class frmMenuNhom
             Select Case Me.Text
                 Case "ĐỔI TÊN nhóm:"
                     ' Code 0 is the default group and cannot be renamed or deleted.
-                    If NhapKho.treeNhomThuoc.SelectedNode.Name = 0 Then
+                    If Fenvaza.NhapKho.treeNhomThuoc.SelectedNode.Name = 0 Then
                         Dim message1 As New frmDialog("Đây là nhóm mặc định, không thể đổi tên nhóm này")
                         Return
                     End If
@@ -91,7 +91,7 @@ Public Class frmMenuNhom
                         Me.TextBox1.Focus()
                         Return
                     End If
-                    With NhapKho
+                    With Fenvaza.NhapKho
                         action = "Đổi tên nhóm"
                         old_name = .treeNhomThuoc.SelectedNode.Text
                         new_name = Me.TextBox1.Text
@@ -142,7 +142,7 @@ Public Class frmMenuNhom
                     ' error the stock form is closed too.
                     Dim nhom_error As Boolean = Me.catchException()
                     If nhom_error Then
-                        NhapKho.Close()
+                        Fenvaza.NhapKho.Close()
                     End If
                 Case "THÊM nhóm:"
                     Me.TextBox1.Text = Me.TextBox1.Text.Replace("@", "")
@@ -156,12 +156,12 @@ Public Class frmMenuNhom
                     Connecting.cmd.CommandText = "Select Max(manhom) from " & Multi.dsnhomthuoc & ""
                     Dim ma As Integer = Connecting.cmd.ExecuteScalar
                     ma = ma + 1
-                    With NhapKho
+                    With Fenvaza.NhapKho
                         action = "Thêm nhóm mới"
                         old_name = ""
                         new_name = Me.TextBox1.Text
                         act = "add"
-                        Dim vitri As Integer = CInt(.treeNhomThuoc.Nodes(NhapKho.treeNhomThuoc.Nodes.Count - 1).Name)
+                        Dim vitri As Integer = CInt(.treeNhomThuoc.Nodes(Fenvaza.NhapKho.treeNhomThuoc.Nodes.Count - 1).Name)
                         .dsNhom.Add(Me.TextBox1.Text & "@" & ma.ToString) 'Thêm tên và mã vào biến dsNhom.
                         .dsNhom.Sort() 'Sắp xếp tên các nhóm.
                         .treeNhomThuoc.Nodes.Clear() 'Xóa tất cả các nút trong menu nhóm để chuẩn bị thêm lại - công việc 1: Bỏ thuốc ở nút không phải thư mục ra.
@@ -201,22 +201,22 @@ Public Class frmMenuNhom
                     loader.RunLoadModal()
                     Dim nhom_error As Boolean = Me.catchException()
                     If nhom_error Then
-                        NhapKho.Close()
+                        Fenvaza.NhapKho.Close()
                     End If
                 Case "XÓA nhóm:"
-                    If NhapKho.treeNhomThuoc.SelectedNode.Name = 0 Then
+                    If Fenvaza.NhapKho.treeNhomThuoc.SelectedNode.Name = 0 Then
                         Dim message1 As New frmDialog("Đây là nhóm mặc định, không thể xóa nhóm này")
                         Return
                     End If
                     ' Deleting is allowed only while NhapKho.dtViewKho has no rows.
-                    If NhapKho.dtViewKho.Count > 0 Then
+                    If Fenvaza.NhapKho.dtViewKho.Count > 0 Then
                         Dim message2 As New frmDialog("Phải chuyển tất cả thuốc/vật tư ra khỏi nhóm trước khi xóa nhóm.")
                         Return
                     End If
                     ' The code is read before the node is removed, since removal changes
                     ' SelectedNode; it reaches commissionXoaNhom through Loading.agr.
-                    Dim nhomSend As String = NhapKho.treeNhomThuoc.SelectedNode.Name
-                    With NhapKho
+                    Dim nhomSend As String = Fenvaza.NhapKho.treeNhomThuoc.SelectedNode.Name
+                    With Fenvaza.NhapKho
                         action = "Xóa nhóm thuốc"
                         old_name = .treeNhomThuoc.SelectedNode.Text
                         new_name = ""
@@ -251,7 +251,7 @@ Public Class frmMenuNhom
                     loader.RunLoadModal()
                     Dim nhom_error As Boolean = Me.catchException()
                     If nhom_error Then
-                        NhapKho.Close()
+                        Fenvaza.NhapKho.Close()
                     End If
             End Select
     

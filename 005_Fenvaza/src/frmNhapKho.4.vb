@@ -390,7 +390,7 @@ tao_thuoc:
     Sub New()
         Me.InitializeComponent()
     End Sub
-    Dim dsNhom As New ArrayList, comboSource As New Dictionary(Of String, String)
+    Friend dsNhom As New ArrayList, comboSource As New Dictionary(Of String, String)
 #Region " Form event "
     Private Sub cmdXoa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdXoa.Click
         If delMathuoc.Text = "" Then Exit Sub

@@ -7,7 +7,7 @@ Namespace Global.Brirerex
 Public Class PrintSPort
 
     Private TsP As TransPrint
-    Private dgoc As String = My.Application.Info.DirectoryPath
+    Private dgoc As String = Global.Fenvaza.My.Application.Info.DirectoryPath
 
 
     Private doing As Boolean

@@ -1,0 +1,4 @@
+Partial Class UploadDATA
+    Private Sub UploadDT(ByVal code As Object)
+    End Sub
+End Class

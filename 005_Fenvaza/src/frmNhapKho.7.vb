@@ -1,0 +1,4 @@
+Partial Public Class frmNhapKho
+    Friend Sub commissionLoadNgaynhap()
+    End Sub
+End Class
