@@ -36,7 +36,7 @@ Public Class update
     ''' </summary>
     Private Sub RunBackDate()
         Do
-            Dim pp() As Process = Process.GetProcessesByName("Fenvaza")
+            Dim pp() As Process = FenvazaProcesses()
             If pp.Count = 0 Then Exit Do
             Thread.Sleep(500)
         Loop
@@ -46,7 +46,7 @@ Public Class update
             For Each ll In lx
                 If ll.IndexOf("_old") > -1 And ll.IndexOf("update.exe") < 0 Then
                     i += 1
-                    Dim st As String = ll.Substring(ll.LastIndexOf("\") + 1)
+                    Dim st As String = IO.Path.GetFileName(ll)
                     Dim sto As String = st.Replace("_old", "")
                     If IO.File.Exists(dir & "\" & sto) = True Then
                         IO.File.Delete(dir & "\" & sto)
@@ -76,7 +76,7 @@ Public Class update
     ''' </summary>
     Private Sub RunUpDate()
         Do
-            Dim pp() As Process = Process.GetProcessesByName("Fenvaza")
+            Dim pp() As Process = FenvazaProcesses()
             If pp.Count = 0 Then Exit Do
             For i As Integer = 0 To pp.Count - 1
                 pp(i).Kill()
@@ -131,7 +131,7 @@ Public Class update
             Me.Timer1.Enabled = False
             System.Diagnostics.Process.Start(dir & "\Fenvaza.exe")
             Do
-                Dim pp() As Process = Process.GetProcessesByName("Fenvaza")
+                Dim pp() As Process = FenvazaProcesses()
                 If pp.Count > 0 Then Exit Do
                 Thread.Sleep(500)
             Loop
@@ -155,7 +155,7 @@ Public Class update
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         System.Diagnostics.Process.Start(dir & "\Fenvaza.exe")
         Do
-            Dim pp() As Process = Process.GetProcessesByName("Fenvaza")
+            Dim pp() As Process = FenvazaProcesses()
             If pp.Count > 0 Then Exit Do
             Thread.Sleep(100)
         Loop
