@@ -12,22 +12,27 @@ Module Connecting
     ''' <summary>The kind of database this program works on: "typeOfConnect" of the program's .config, "oledb" if it names none.</summary>
     Public typeOfConnect As String = If(Configuration.ConfigurationManager.AppSettings("typeOfConnect"), "oledb")
     ' The shared connection objects are MySQL ones when the configuration says "mysql" (NewCommands), OleDb otherwise.
-    Public con As Object = New OleDbConnection
-    Public cmd As Object = New OleDb.OleDbCommand
-    Public cmd1 As Object = New OleDb.OleDbCommand
-    Public cmd2 As Object = New OleDb.OleDbCommand
+    Public con As Object
+    Public cmd As Object
+    Public cmd1 As Object
+    Public cmd2 As Object
     Public dtreader As Object
-    Public adapter1 As Object = New OleDb.OleDbDataAdapter
-    Public adapter2 As Object = New OleDb.OleDbDataAdapter
-    Public cmdbuider1 As Object = New OleDb.OleDbCommandBuilder(adapter1)
-    Public cmdbuider2 As Object = New OleDb.OleDbCommandBuilder(adapter2)
+    Public adapter1 As Object
+    Public adapter2 As Object
+    Public cmdbuider1 As Object
+    Public cmdbuider2 As Object
+
+    Sub New()
+        NewCommands(True, typeOfConnect)
+    End Sub
 
     ''' <summary>
-    ''' Makes new shared commands, adapters and builders of the configuration's kind; with
-    ''' newConnection also the connection and cmd.
+    ''' Makes new shared commands, adapters and builders of the configuration's kind (or of kind);
+    ''' with newConnection also the connection and cmd.
     ''' </summary>
-    Public Sub NewCommands(Optional ByVal newConnection As Boolean = False)
-        If db.typeDB = "mysql" Then
+    Public Sub NewCommands(Optional ByVal newConnection As Boolean = False, Optional ByVal kind As String = "")
+        If kind = "" Then kind = db.typeDB
+        If kind = "mysql" Then
             If newConnection Then con = New MySqlConnection : cmd = New MySqlCommand
             cmd1 = New MySqlCommand : cmd2 = New MySqlCommand
             adapter1 = New MySqlDataAdapter : adapter2 = New MySqlDataAdapter
