@@ -1,0 +1,77 @@
+Imports System.Windows.Forms
+Imports Fenvaza
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' Starts Fenvaza in the test host as its start does, from a saved configuration (config.bin) whose
+''' usage code names the test database (t_fenvaza, or the variable TEST_DB), made from the program's schema; the HTTP stand-in
+''' serves its web. Dialogs are answered with Answer and their messages kept in Messages.
+''' </summary>
+Public Class FenvazaApp
+    Implements IDisposable
+    Public Shared ReadOnly Name As String = If(Environment.GetEnvironmentVariable("TEST_DB"), "t_fenvaza")
+    Public Shared ReadOnly Code As String = Middle.Config.Mahoa("fenvaza@" & Name & "@localhost@fenvaza")
+    Public Shared Answer As Boolean = True
+    Public Shared ReadOnly Messages As New List(Of String)
+    Public ReadOnly Main As Global.Fenvaza.Fenvaza
+    Private ReadOnly web As New StandIn
+    Private WithEvents answerer As New Timer With {.Interval = 50, .Enabled = True}
+
+    Public Sub New()
+        Sql("DROP DATABASE IF EXISTS " & Name & "; CREATE DATABASE " & Name & " CHARACTER SET utf8; USE " & Name & "; " &
+            IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_Fenvaza", "db", "schema.sql")))
+        Using fs As New IO.FileStream(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "config.bin"), IO.FileMode.Create)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, New Confik(Code, 18))
+        End Using
+        Main = Global.Fenvaza.My.MyProject.Forms.Fenvaza
+        Main.Show()
+        Login("admin", "abc123")
+    End Sub
+
+    ''' <summary>Runs SQL on the test database as root and gives the first column of the first row.</summary>
+    Public Shared Function Sql(ByVal text As String) As Object
+        Using c As New MySqlConnection("server=localhost;uid=root;pwd=YOUR_PASSWORD;database=mysql;Character Set=utf8;Allow User Variables=True")
+            c.Open()
+            If text.IndexOf("DROP DATABASE") < 0 Then c.ChangeDatabase(Name)
+            Return New MySqlCommand(text, c).ExecuteScalar()
+        End Using
+    End Function
+
+    Public Sub Login(ByVal user As String, ByVal pass As String)
+        Main.fLogin.txtUser.Text = user
+        Main.fLogin.txtPass.Text = pass
+        Main.fLogin.OK.PerformClick()
+        Pump()
+    End Sub
+
+    ''' <summary>Lets the program handle its pending messages for ms milliseconds.</summary>
+    Public Shared Sub Pump(Optional ByVal ms As Integer = 300)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While Now < until
+    End Sub
+
+    Private Sub answerer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles answerer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If TypeOf f Is frmDialog Then
+                Messages.Add(CType(f, frmDialog).lbMessage.Text)
+                f.DialogResult = If(Answer, DialogResult.Yes, DialogResult.No)
+            ElseIf f.GetType.Name = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = If(Answer, DialogResult.Yes, DialogResult.No)
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        answerer.Dispose()
+        web.Dispose()
+    End Sub
+End Class
+
+<CollectionDefinition("Fenvaza")>
+Public Class FenvazaCollection
+    Implements ICollectionFixture(Of FenvazaApp)
+End Class

@@ -1,0 +1,36 @@
+Imports Fenvaza
+
+''' <summary>The start on MariaDB from a saved configuration, the log-in and the rights per mode.</summary>
+<Collection("Fenvaza")>
+Public Class StartTests
+    Private ReadOnly app As FenvazaApp
+
+    Public Sub New(ByVal app As FenvazaApp)
+        Me.app = app
+    End Sub
+
+    <Fact>
+    Public Sub StartOpensMySqlFromSavedConfiguration()
+        Assert.IsType(Of MySql.Data.MySqlClient.MySqlConnection)(Connecting.con)
+        Assert.Equal(ConnectionState.Open, Connecting.con.State)
+        Assert.Contains("Quầy thuốc số 1", app.Main.tsQuaythuoc.Text)
+    End Sub
+
+    <Fact>
+    Public Sub LogInChecksPasswordAndSetsRightsPerMode()
+        FenvazaApp.Sql("INSERT IGNORE INTO `user` VALUES ('quanly',MD5('ql'),3,'Quản lý','')")
+        FenvazaApp.Answer = True
+        app.Main.ThoatNguoiDung.PerformClick()
+        Assert.False(app.Main.MenuStrip1.Visible)
+        app.Login("admin", "wrong")
+        Assert.True(app.Main.fLogin.lbWrong.Visible)
+        app.Login("quanly", "ql")
+        Assert.True(app.Main.BanLe.Enabled)
+        Assert.False(app.Main.PhanQuyen.Enabled)
+        app.Main.ThoatNguoiDung.PerformClick()
+        app.Login("admin", "abc123")
+        Assert.True(app.Main.MenuStrip1.Visible)
+        Assert.True(app.Main.PhanQuyen.Enabled)
+        Assert.True(app.Main.mnMorong.Enabled)
+    End Sub
+End Class
