@@ -18,7 +18,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub LogInChecksPasswordAndSetsRightsPerMode()
-        FenvazaApp.Sql("INSERT IGNORE INTO `user` VALUES ('quanly',MD5('ql'),3,'Quản lý','')")
+        FenvazaApp.Sql("INSERT IGNORE INTO `user` (`user`,`password`,`mode`) VALUES ('quanly',MD5('ql'),3)")
         FenvazaApp.Answer = True
         app.Main.ThoatNguoiDung.PerformClick()
         Assert.False(app.Main.MenuStrip1.Visible)

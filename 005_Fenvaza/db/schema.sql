@@ -3,9 +3,9 @@
 -- Load into an empty database: mysql mnphar < schema.sql
 SET NAMES utf8;
 
-CREATE TABLE `user` (`user` varchar(50) NOT NULL,`password` varchar(50) DEFAULT NULL,`mode` tinyint(3) unsigned NOT NULL DEFAULT '0',`ten_user` varchar(50) DEFAULT NULL,`email_user` varchar(50) DEFAULT NULL,PRIMARY KEY (`user`)) ENGINE=InnoDB DEFAULT CHARSET=utf8;
--- The administrator: user admin, password abc123 (stored as Encrypt.md5 stores it).
-INSERT INTO `user` VALUES ('admin',MD5('abc123'),1,'Administrator','admin@pharmacy.example');
+CREATE TABLE `user` (`user` varchar(50) NOT NULL,`password` varchar(50) DEFAULT NULL,`mode` tinyint(3) unsigned NOT NULL DEFAULT '0',`ten_user` varchar(50) DEFAULT NULL,`email_user` varchar(50) DEFAULT NULL,`id` int(11) NOT NULL AUTO_INCREMENT,PRIMARY KEY (`user`),UNIQUE KEY (`id`)) ENGINE=InnoDB DEFAULT CHARSET=utf8;
+-- The administrator: user admin, password abc123 (stored as Encrypt.md5 stores it); id is read by 003's ModuleTest.
+INSERT INTO `user` (`user`,`password`,`mode`,`ten_user`,`email_user`) VALUES ('admin',MD5('abc123'),1,'Administrator','admin@pharmacy.example');
 
 CREATE TABLE `writelog` (`stt` int(11) NOT NULL AUTO_INCREMENT,`date_change` datetime DEFAULT NULL,`code` varchar(15) DEFAULT NULL,`name` varchar(100) DEFAULT NULL,`lot` varchar(20) DEFAULT NULL,`field_name` varchar(20) DEFAULT NULL,`old_value` varchar(100) DEFAULT NULL,`new_value` varchar(100) DEFAULT NULL,`method` smallint(6) DEFAULT NULL,`user_do` varchar(50) DEFAULT NULL,`db` int(11) DEFAULT NULL,PRIMARY KEY (`stt`)) ENGINE=InnoDB DEFAULT CHARSET=utf8;
 
