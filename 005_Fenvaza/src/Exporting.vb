@@ -164,7 +164,11 @@ Public Class Exporting
         releaseObject(xlWorkBook)
         releaseObject(xlWorkSheet)
 
-        System.Diagnostics.Process.Start(pathFile)
+        ' Where no program opens the file (Mono opens none), it stays in the Excels folder.
+        Try
+            System.Diagnostics.Process.Start(pathFile)
+        Catch
+        End Try
         doneRun = True
     End Sub
 

@@ -98,7 +98,8 @@ Public Class ImportExcel
             If xlsErr = True Then
                 Exit Sub
             End If
-            ProgressBar1.Value = pbar
+            ' Mono's controls may not be drawn from another thread: a changed value is set on the form's.
+            If ProgressBar1.Value <> pbar Then ProgressBar1.Invoke(New MethodInvoker(Sub() ProgressBar1.Value = pbar))
         End While
     End Sub
 
@@ -908,7 +909,7 @@ L0:
         ProgressBar2.Maximum = rowsLoaded
         Dim scroolX As Integer = 0
         If DGView.RowCount > 0 Then
-            scroolX = DGView.FirstDisplayedCell.RowIndex
+            scroolX = DGView.FirstDisplayedScrollingRowIndex
         End If
 
         Dim grouxid As Integer = 0

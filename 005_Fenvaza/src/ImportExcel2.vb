@@ -126,7 +126,8 @@ Public Class ImportExcel2
     Private Sub Observe()
         Do Until ProgressBar1.Value >= ProgressBar1.Maximum
             If xlsErr Then Exit Do
-            ProgressBar1.Value = pbar
+            ' Mono's controls may not be drawn from another thread: a changed value is set on the form's.
+            If ProgressBar1.Value <> pbar Then ProgressBar1.Invoke(New MethodInvoker(Sub() ProgressBar1.Value = pbar))
         Loop
     End Sub
 
@@ -732,7 +733,7 @@ check:
         ' First visible row is remembered so that the scroll position can be restored after the
         ' update.
         If DGView.RowCount > 0 Then
-            cF = DGView.FirstDisplayedCell.RowIndex
+            cF = DGView.FirstDisplayedScrollingRowIndex
         End If
 
         With DtsImport.Tables("tblImport2")

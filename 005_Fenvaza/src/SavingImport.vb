@@ -104,7 +104,8 @@ Public Class SavingImport
     End Sub
     Private Sub Observe()
         Do
-            tientrinhBar.Value = i
+            ' Mono's controls may not be drawn from another thread: a changed value is set on the form's.
+            If tientrinhBar.Value <> i Then tientrinhBar.Invoke(New MethodInvoker(Sub() tientrinhBar.Value = i))
         Loop While doneRun = False AndAlso runErr = False
         Me.Close()
     End Sub
