@@ -129,7 +129,8 @@ Public Class update
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         If launch = True Then
             Me.Timer1.Enabled = False
-            System.Diagnostics.Process.Start(dir & "\Fenvaza.exe")
+            ' Fenvaza is started by its real path, as Mono reads its .config (settings, proxy) only under that.
+            System.Diagnostics.Process.Start(IO.Path.Combine(dir, "Fenvaza.exe"))
             Do
                 Dim pp() As Process = FenvazaProcesses()
                 If pp.Count > 0 Then Exit Do
@@ -153,7 +154,7 @@ Public Class update
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        System.Diagnostics.Process.Start(dir & "\Fenvaza.exe")
+        System.Diagnostics.Process.Start(IO.Path.Combine(dir, "Fenvaza.exe"))
         Do
             Dim pp() As Process = FenvazaProcesses()
             If pp.Count > 0 Then Exit Do

@@ -897,7 +897,8 @@ Public Class Fenvaza
         If CheckPass.checktrue = False Then Exit Sub
  
         If MessageBox.Show("Phần mềm sẽ trở lại phiên bản trước đây. Bạn đã sẵn sàng?", "Trở lại phiên bản trước", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
-        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\update.exe")
+        ' Started by its real path: Mono reads a program's .config only under that.
+        System.Diagnostics.Process.Start(IO.Path.Combine(My.Application.Info.DirectoryPath, "update.exe"))
         Thread.Sleep(200)
         Application.ExitThread()
     End Sub

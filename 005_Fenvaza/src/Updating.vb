@@ -132,7 +132,8 @@ Public Class Updating
     Private Sub client_DownloadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
         f2 = f2 + 1
         If f2 = l.Length Then
-            If f1 = l.Length * 2 Then
+            ' Every file reached 100 % (Mono reports it once a file, .NET twice).
+            If f1 >= l.Length Then
 
                 If File.Exists(My.Application.Info.DirectoryPath + "\update.exe__") Then
                     Try
@@ -148,7 +149,8 @@ Public Class Updating
                 End If
 
                 MessageBox.Show("Cập nhật thành công, hãy click OK để khởi động lại phần mềm", "Cập nhật Fenvaza", MessageBoxButtons.OK)
-                Process.Start(My.Application.Info.DirectoryPath + "\update.exe")
+                ' Started by its real path: Mono reads a program's .config (update.exe's binding redirects) only under that.
+                Process.Start(Path.Combine(My.Application.Info.DirectoryPath, "update.exe"))
                 Thread.Sleep(200)
                 System.Windows.Forms.Application.ExitThread()
                 Return
