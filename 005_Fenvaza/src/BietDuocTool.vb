@@ -92,24 +92,26 @@ Public Class BietDuocTool
 
             Dim dta As New DataView
             Dim cf As New Confik(dataDir, "<DATABASE_PASSWORD>")
-            Dim cnn As New OleDbConnection
+            Dim cnn As OleDbConnection = Nothing
             Dim sql As New OleDbCommand
 
             ' The provider that opens the file is remembered in db.ADBe. ghi is set only when it
             ' had to be probed, so FormClosing then writes db to config.bin.
             If db.ADBe = "oleV4" Then
-                cnn.ConnectionString = cf.StringOle
+                cnn = New OleDbConnection(cf.StringOle)
             ElseIf db.ADBe = "oleV6" Then
-                cnn.ConnectionString = cf.StringOle64
+                cnn = New OleDbConnection(cf.StringOle64)
             Else
-                cnn.ConnectionString = cf.StringOle
+                ' Each probe makes its connection inside the Try: where there is no OLE DB at all
+                ' (Mono), making the connection fails as opening it does.
                 Try
+                    cnn = New OleDbConnection(cf.StringOle)
                     cnn.Open()
                     cnn.Close()
                     db.ADBe = "oleV4"
                 Catch
-                    cnn.ConnectionString = cf.StringOle64
                     Try
+                        cnn = New OleDbConnection(cf.StringOle64)
                         cnn.Open()
                     Catch
                         Dim alert As New AskBdEngine(True)

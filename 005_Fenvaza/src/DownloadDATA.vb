@@ -7,7 +7,8 @@ Public Class DownloadDATA
     Dim fData As String = ""
     Dim done As Boolean = False
     Dim running As Boolean = False
-    Dim condownload As New OleDbConnection
+    ' Made by the provider probe in Timer1_Tick.
+    Dim condownload As OleDbConnection
     Dim cmddownload As New OleDbCommand
     Dim adapdownload As OleDbDataAdapter
     Dim cmdbuilt_dl As OleDbCommandBuilder
@@ -236,18 +237,20 @@ id_:
         ' A known provider is used as is. An unknown one is found by trying the first string and
         ' then the 64-bit one, and the choice is saved to config.bin.
         If db.ADBe = "oleV4" Then
-            condownload.ConnectionString = con2copy.StringOle()
+            condownload = New OleDbConnection(con2copy.StringOle())
         ElseIf db.ADBe = "oleV6" Then
-            condownload.ConnectionString = con2copy.StringOle64()
+            condownload = New OleDbConnection(con2copy.StringOle64())
         Else
-            condownload.ConnectionString = con2copy.StringOle()
+            ' Each probe makes its connection inside the Try: where there is no OLE DB at all
+            ' (Mono), making the connection fails as opening it does.
             Try
+                condownload = New OleDbConnection(con2copy.StringOle())
                 condownload.Open()
                 condownload.Close()
                 db.ADBe = "oleV4"
             Catch
-                condownload.ConnectionString = con2copy.StringOle64()
                 Try
+                    condownload = New OleDbConnection(con2copy.StringOle64())
                     condownload.Open()
                 Catch
                     ' Neither provider opened the file, so the download stops and the connection

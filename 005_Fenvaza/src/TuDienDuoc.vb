@@ -49,19 +49,21 @@ Public Class TuDienDuoc
             End If
 
             Dim jetconex As New Confik(filepath, "quanyc8683")
-            Dim dicex As New OleDb.OleDbConnection
+            Dim dicex As OleDb.OleDbConnection
             Dim dicquery As New OleDb.OleDbCommand
             Dim jetquery2 As New OleDb.OleDbCommand
 
             ' The provider choice is cached in Connecting.db.ADBe. Any other value triggers a
             ' probe: StringOle first, then StringOle64.
             If Connecting.db.ADBe = "oleV4" Then
-                dicex.ConnectionString = jetconex.StringOle
+                dicex = New OleDb.OleDbConnection(jetconex.StringOle)
             ElseIf Connecting.db.ADBe = "oleV6" Then
-                dicex.ConnectionString = jetconex.StringOle64
+                dicex = New OleDb.OleDbConnection(jetconex.StringOle64)
             Else
-                dicex.ConnectionString = jetconex.StringOle
+                ' Each probe makes its connection inside the Try: where there is no OLE DB at all
+                ' (Mono), making the connection fails as opening it does.
                 Try
+                    dicex = New OleDb.OleDbConnection(jetconex.StringOle)
                     dicex.Open()
                     dicex.Close()
                     db.ADBe = "oleV4"
@@ -70,8 +72,8 @@ Public Class TuDienDuoc
                     GoTo saveconfig
                 Catch
                 End Try
-                dicex.ConnectionString = jetconex.StringOle64
                 Try
+                    dicex = New OleDb.OleDbConnection(jetconex.StringOle64)
                     dicex.Open()
                 Catch
                     ' Neither provider could open the file, so the form closes without loading

@@ -5,7 +5,8 @@ Partial Public Class UploadDATA
 
     Private fData As String = ""
     Private table_name_of, table_name_on As String
-    Private conupload As New OleDbConnection
+    ' Made by the provider probe in Timer1_Tick.
+    Private conupload As OleDbConnection
     Private cmdupload As New OleDbCommand
     Private dtreader_up As OleDbDataReader
     Private adapupload As OleDbDataAdapter
@@ -477,17 +478,19 @@ y:
 
             Dim c As New Confik(fData)
             If db.ADBe = "oleV4" Then
-                conupload.ConnectionString = c.StringOle()
+                conupload = New OleDbConnection(c.StringOle())
             ElseIf db.ADBe = "oleV6" Then
-                conupload.ConnectionString = c.StringOle64()
+                conupload = New OleDbConnection(c.StringOle64())
             Else
                 'Kiem tra Version cua Access Database
-                conupload.ConnectionString = c.StringOle()
+                ' Each probe makes its connection inside the Try: where there is no OLE DB at all
+                ' (Mono), making the connection fails as opening it does.
                 Try
+                    conupload = New OleDbConnection(c.StringOle())
                     conupload.Open() : conupload.Close() : db.ADBe = "oleV4"
                 Catch
-                    conupload.ConnectionString = c.StringOle64()
                     Try
+                        conupload = New OleDbConnection(c.StringOle64())
                         conupload.Open()
                     Catch ex As Exception
                         ' Thong bao neu chua cai dat database engine.
@@ -691,7 +694,7 @@ Z:
 
 
     Private Sub UploadDATA_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        conupload.Close()
+        If conupload IsNot Nothing Then conupload.Close()
         _onlyOneConnect = 0
         If Not done Then Fenvaza.Timer4.Enabled = True
     End Sub
