@@ -62,7 +62,7 @@ Public Class DownloadOption
         listx.Clear()
         Dim strID As String
         For Each x As Object In Me.lstDownload.CheckedItems
-            strID = lstDownload.Items.IndexOf(x)
+            strID = x.ToString
             strID = strID.Substring(strID.LastIndexOf("#") + 1).Replace(")", "")
             listx.Add(CInt(strID))
         Next
