@@ -15,7 +15,7 @@ Public Class PhanQuyen
         If catchException() Then Exit Sub
         Dim index As Integer = Nothing
         While (TreeView0(1, index) <> "")
-            TreeView1.Nodes.Add(TreeView0(0, index), TreeView0(1, index), TreeView0(2, index))
+            TreeView1.Nodes.Add(TreeView0(0, index), TreeView0(1, index), CInt(TreeView0(2, index)))
             index = index + 1
         End While
     End Sub
@@ -164,7 +164,7 @@ Public Class PhanQuyen
 
         Dim i As Integer = Nothing
         While (TreeView0(1, i) <> "")
-            TreeView1.Nodes.Add(TreeView0(0, i), TreeView0(1, i), TreeView0(2, i))
+            TreeView1.Nodes.Add(TreeView0(0, i), TreeView0(1, i), CInt(TreeView0(2, i)))
             i = i + 1
         End While
 
@@ -220,7 +220,7 @@ Public Class PhanQuyen
 
         Dim i As Integer = Nothing
         While (TreeView0(1, i) <> "")
-            TreeView1.Nodes.Add(TreeView0(0, i), TreeView0(1, i), TreeView0(2, i))
+            TreeView1.Nodes.Add(TreeView0(0, i), TreeView0(1, i), CInt(TreeView0(2, i)))
             i = i + 1
         End While
         txtUser.Text = ""
@@ -291,7 +291,7 @@ Public Class PhanQuyen
 
         Dim i As Integer = Nothing
         While (TreeView0(1, i) <> "")
-            TreeView1.Nodes.Add(TreeView0(0, i), TreeView0(1, i), TreeView0(2, i))
+            TreeView1.Nodes.Add(TreeView0(0, i), TreeView0(1, i), CInt(TreeView0(2, i)))
             i = i + 1
         End While
 
