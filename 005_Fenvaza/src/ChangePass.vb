@@ -54,6 +54,7 @@ Public Class ChangePass
                 Exit Sub
             End If
             Fenvaza.emailx = txtEmail.Text
+            If mkmoi1.Text.Length > 0 Then Fenvaza.passx = Encrypt.md5(mkmoi1.Text)
             Me.Close()
             Dim f As New frmDialog("Thay đổi thông tin thành công!!!")
         End If
