@@ -65,7 +65,9 @@ Public Class frmDulieuOnline
         Try
             conTest.Open()
         Catch ex As Exception
-            ErrManagement.Err = ex.Message
+            ' MySql.Data 8 wraps the server's refusal (Access denied, Unknown database) in its own
+            ' "Authentication to host ..." text; WrongCode reads the server's.
+            ErrManagement.Err = If(TypeOf ex.InnerException Is MySqlException, ex.InnerException.Message, ex.Message)
         End Try
     End Sub
 
