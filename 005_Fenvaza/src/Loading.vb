@@ -259,7 +259,13 @@ Public Class Loading
                 End Try
 
             Case "getlicense"
-                agr = Lisence.License()
+                ' The serial needs the CPU id from WMI; where there is none, the error goes to the caller.
+                Try
+                    agr = Lisence.License()
+                Catch ex As Exception
+                    runErr = True
+                    ErrManagement.Err = ex.Message
+                End Try
 
             Case "load_lich_su_edit"
                 LichSuEdit.commissionLoadLichSuE()

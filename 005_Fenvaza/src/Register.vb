@@ -10,6 +10,12 @@ Public Class Register
         Dim ld As New Loading(True)
         ld.Command = "getlicense"
         ld.RunLoadModal()
+        ' No serial can be read (no CPU id here): nothing to register against, the window closes.
+        If Loading.runErr Then
+            MessageBox.Show(ErrManagement.Err, "Lỗi:", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.Close()
+            Return
+        End If
         Dim str As String() = Split(Loading.agr)
         Me.txtSerial.Text = str(0)
         Me.id = str(1)
