@@ -61,6 +61,9 @@ Public Class FenvazaApp
             ElseIf f.GetType.Name = "MessageBoxForm" Then
                 Messages.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = If(Answer, DialogResult.Yes, DialogResult.No)
+            ElseIf TypeOf f Is Loading AndAlso f.Modal AndAlso f.Visible AndAlso CBool(GetType(Form).GetField("closed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)) Then
+                ' Mono without a window manager refuses a Loading's own Close (from its thread, when done) while another modal dialog is active
+                f.DialogResult = DialogResult.Cancel
             End If
         Next
     End Sub

@@ -8,6 +8,7 @@ Public Class StandIn
     Implements IDisposable
     Public ReadOnly Port As Integer
     Dim proc As Process
+    Dim proxy, before As IWebProxy
 
     Public Sub New()
         Dim l As New Sockets.TcpListener(IPAddress.Loopback, 0)
@@ -17,10 +18,14 @@ Public Class StandIn
         proc = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(here, "HttpStandIn.exe") & """ " & Port & " """ & www & """") With {
             .UseShellExecute = False, .RedirectStandardOutput = True})
         proc.StandardOutput.ReadLine() ' its first line says it listens
-        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & Port)
+        before = WebRequest.DefaultWebProxy
+        proxy = New WebProxy("http://127.0.0.1:" & Port)
+        WebRequest.DefaultWebProxy = proxy
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' another collection's stand-in may still be running: its proxy comes back
+        If WebRequest.DefaultWebProxy Is proxy Then WebRequest.DefaultWebProxy = before
         proc.Kill()
         proc.Dispose()
     End Sub
