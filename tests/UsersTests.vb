@@ -14,6 +14,20 @@ Public Class UsersTests
         answering?.Dispose()
         FenvazaApp.Answer = True
         FenvazaApp.Messages.Clear()
+        Unarm()
+    End Sub
+
+    ''' <summary>
+    ''' Stops the log-in's update reminder (NoticesAndNewVersionShownAfterLogIn tests one of its own), so its Loading
+    ''' does not start inside another step's Loading: their shared flags would keep the connection taken.
+    ''' </summary>
+    Private Shared Sub Unarm()
+        Global.Fenvaza.My.MyProject.Forms.frmRemindUpdate.Timer1.Enabled = False
+    End Sub
+
+    Private Sub LogIn(ByVal user As String, ByVal pass As String)
+        app.Login(user, pass)
+        Unarm()
     End Sub
 
     ''' <summary>Answers the next CheckPass with pass, and cancels it if that is refused.</summary>
@@ -103,7 +117,7 @@ Public Class UsersTests
         Try
             For Each u In {"nk", "bh", "bn"}
                 app.Main.ThoatNguoiDung.PerformClick()
-                app.Login(u, "x")
+                LogIn(u, "x")
                 With app.Main
                     Assert.Equal(u <> "nk", .BanLe.Enabled)
                     Assert.Equal(u <> "bh", .NhapThuocVatTu.Enabled)
@@ -116,7 +130,7 @@ Public Class UsersTests
             Assert.Equal("Quyền hạn: Bán hàng và nhập hàng", app.Main.tsQuyen.Text)
         Finally
             app.Main.ThoatNguoiDung.PerformClick()
-            app.Login("admin", "abc123")
+            LogIn("admin", "abc123")
             FenvazaApp.Sql("DELETE FROM `user` WHERE `user` IN ('nk','bh','bn')")
         End Try
     End Sub
@@ -152,7 +166,7 @@ Public Class UsersTests
             Assert.True(app.Main.fLogin.Visible)
         Finally
             FenvazaApp.Sql("UPDATE `user` SET password=MD5('abc123') WHERE `user`='admin'")
-            app.Login("admin", "abc123")
+            LogIn("admin", "abc123")
             mailPort.Value = oldPort
             sink.Kill()
             If Directory.Exists(box) Then Directory.Delete(box, True)
@@ -280,7 +294,7 @@ Public Class UsersTests
         Assert.Equal(other, Connecting.db.CodeDB)
         Assert.Equal(ConnectionState.Open, Connecting.con.State)
         Assert.True(app.Main.fLogin.Visible)
-        app.Login("admin", "abc123")
+        LogIn("admin", "abc123")
     End Sub
 
     <Fact>
