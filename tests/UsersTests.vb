@@ -113,7 +113,7 @@ Public Class UsersTests
 
     <Fact>
     Public Sub RightsFollowModesFourFiveAndSixteen()
-        FenvazaApp.Sql("INSERT INTO `user` VALUES ('nk',MD5('x'),4,'',''),('bh',MD5('x'),5,'',''),('bn',MD5('x'),16,'','')")
+        FenvazaApp.Sql("INSERT INTO `user` (`user`,`password`,`mode`) VALUES ('nk',MD5('x'),4),('bh',MD5('x'),5),('bn',MD5('x'),16)")
         Try
             For Each u In {"nk", "bh", "bn"}
                 app.Main.ThoatNguoiDung.PerformClick()
@@ -153,6 +153,7 @@ Public Class UsersTests
             Dim f = Child(Of ForgetPass)()
             f.txtUser.Text = "admin" : f.txtEmail.Text = "sai@pharmacy.example" : f.Button1.PerformClick()
             Assert.True(Said("Rất tiếc, email hoặc tên đăng nhập chưa chính xác!"))
+            FenvazaApp.Sql("UPDATE `user` SET password=MD5('quen') WHERE `user`='admin'")
             f.txtEmail.Text = "admin@pharmacy.example" : f.Button1.PerformClick()
             Assert.True(Said("Đã gửi mail phục hồi đến hộp thư của bạn."), String.Join("|", FenvazaApp.Messages))
             Dim mail = File.ReadAllText(Directory.GetFiles(Path.Combine(box, "new")).Single)
@@ -162,7 +163,7 @@ Public Class UsersTests
             f.txtRecoverCode.Text = "sai" : f.Button2.PerformClick()
             Assert.True(Said("Mã phục hồi hoặc tên đăng nhập chưa đúng"))
             f.txtRecoverCode.Text = code : f.Button2.PerformClick()
-            Assert.Equal("e9a5b934db6905019371cfe0d9a9ede8", FenvazaApp.Sql("SELECT password FROM `user` WHERE `user`='admin'"))
+            Assert.Equal(FenvazaApp.Sql("SELECT MD5('abc123')"), FenvazaApp.Sql("SELECT password FROM `user` WHERE `user`='admin'"))
             Assert.True(app.Main.fLogin.Visible)
         Finally
             FenvazaApp.Sql("UPDATE `user` SET password=MD5('abc123') WHERE `user`='admin'")

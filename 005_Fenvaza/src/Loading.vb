@@ -204,8 +204,10 @@ Public Class Loading
             Case "resetpass"
 
                 Try
-                    Connecting.cmd.CommandText = "Update `User` Set User.password='e9a5b934db6905019371cfe0d9a9ede8' Where User.user=?"
+                    ' The password is set to the default abc123, as ForgetPass tells the user.
+                    Connecting.cmd.CommandText = "Update `User` Set User.password=? Where User.user=?"
                     Connecting.cmd.Parameters.Clear()
+                    Connecting.cmd.Parameters.AddWithValue("@password", Encrypt.md5("abc123"))
                     Connecting.cmd.Parameters.AddWithValue("@user", If(agr, ""))
                     Connecting.cmd.ExecuteNonQuery()
                 Catch ex As Exception
