@@ -17,7 +17,6 @@ Partial Public Class frmNhapKho
       dtViewKho.RowFilter = "nhom=0 and del is Null"
     End Try
     dgvDSthuoc.AutoGenerateColumns = False
-    dgvDSthuoc.DataSource = dtViewKho
     dgvDSthuoc.Columns("mathuoc").DataPropertyName = dtViewKho.Table.Columns("mathuoc").ColumnName
     dgvDSthuoc.Columns("ten_hluong").DataPropertyName = dtViewKho.Table.Columns("ten_hluong").ColumnName
     dgvDSthuoc.Columns("thanhphan").DataPropertyName = dtViewKho.Table.Columns("thanhphan").ColumnName
@@ -30,6 +29,7 @@ Partial Public Class frmNhapKho
     dgvDSthuoc.Columns("dongia").DataPropertyName = dtViewKho.Table.Columns("dongia").ColumnName
     dgvDSthuoc.Columns("doc").DataPropertyName = dtViewKho.Table.Columns("doc").ColumnName
     dgvDSthuoc.Columns("nhom").DataPropertyName = dtViewKho.Table.Columns("nhom").ColumnName
+    dgvDSthuoc.DataSource = dtViewKho
   End Sub
   Private Sub treeNhomThuoc_NodeMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles treeNhomThuoc.NodeMouseClick
     treeNhomThuoc.SelectedNode = e.Node

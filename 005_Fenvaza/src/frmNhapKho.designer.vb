@@ -311,6 +311,8 @@ Partial Class frmNhapKho
         Me.ListBox1.FormattingEnabled = True
         Me.ListBox1.ItemHeight = 15
         Me.ListBox1.Location = New System.Drawing.Point(3, 88)
+        ' At least one item high: Mono's ListBox fails to select an item while lower than one item.
+        Me.ListBox1.MinimumSize = New System.Drawing.Size(0, 20)
         Me.ListBox1.Name = "ListBox1"
         Me.ListBox1.Size = New System.Drawing.Size(232, 4)
         Me.ListBox1.TabIndex = 4
