@@ -74,7 +74,8 @@ Partial Public Class frmNhapKho
     file.Close()
   End Sub
 
-  Private sqllogGiaTri As Object()()
+  ' Shared, as commisionCapNhatKho reads it on Loading's thread through that thread's own form.
+  Private Shared sqllogGiaTri As Object()()
 
   ''' <summary>
   ''' MySQL takes named parameters. OLE DB takes positional "?", so parameters must be added in the
