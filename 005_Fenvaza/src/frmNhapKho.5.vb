@@ -352,7 +352,7 @@ Partial Public Class frmNhapKho
     Private Sub newThanhphan_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles newThanhphan.Validating
         newThanhphan.Text = newThanhphan.Text.Replace("'", "").Replace("""", "").Replace("\", "")
     End Sub
-    Private Sub newDonvi_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub newDonvi_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles newDonvi.Validating
         newDonvi.Text = newDonvi.Text.Replace("'", "").Replace("""", "").Replace("\", "")
     End Sub
     Private Sub newSolo_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles newSolo.Validating
@@ -486,7 +486,8 @@ Partial Public Class frmNhapKho
                 ' The row is checked against the database, not dtSet, because another user may
                 ' already have deleted it. A missing row is skipped and sets runOk False, which
                 ' forces the reload below.
-                Dim findCmd As New OleDbCommand("Select mathuoc, daban from " & dsthuoc_kho & " Where mathuoc = ? and del is null", cmd.Connection)
+                Dim findCmd As Object = cmd.Connection.CreateCommand()
+                findCmd.CommandText = "Select mathuoc, daban from " & dsthuoc_kho & " Where mathuoc = ? and del is null"
                 findCmd.Parameters.AddWithValue("@mathuoc", listThuocXoa(i))
                 dtreader = findCmd.ExecuteReader
                 If dtreader.Read Then
@@ -505,7 +506,8 @@ Partial Public Class frmNhapKho
                 ' AddWithValue calls must stay in the same order as code, name, lot and user_do.
                 ' The date is written into the SQL text, not passed as a parameter.
                 Wlog.sqllog1 = "INSERT INTO WriteLog(date_change, code, name, lot, method, user_do, db) VALUES('" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "',?,?,?,0,?," & CInt(xnhom1) & ")"
-                Dim logCmd As New OleDbCommand(Wlog.sqllog1, cmd.Connection)
+                Dim logCmd As Object = cmd.Connection.CreateCommand()
+                logCmd.CommandText = Wlog.sqllog1
                 logCmd.Parameters.AddWithValue("@code", foundRow("mathuoc").ToString)
                 logCmd.Parameters.AddWithValue("@name", foundRow("ten_hluong").ToString)
                 logCmd.Parameters.AddWithValue("@lot", foundRow("solo").ToString)

@@ -84,26 +84,28 @@ Partial Public Class frmNhapKho
         Dim codes As New List(Of String)
         Dim fresh As New DataTable
         Dim lim As Long = underLim
+        ' A command of its own: the shared cmd may hold what the form has just prepared for Loading.
+        Dim rcmd As Object = con.CreateCommand()
         Try
-            cmd.CommandText = "Select id, mathuoc_key From " & dsthuoc_kho_key & " Where id > " & lim & " Order by id"
-            dtreader = cmd.ExecuteReader
-            While dtreader.Read
-                underLim = CLng(dtreader("id"))
-                If Not codes.Contains(dtreader("mathuoc_key").ToString) Then codes.Add(dtreader("mathuoc_key").ToString)
-            End While
-            dtreader.Close()
+            rcmd.CommandText = "Select id, mathuoc_key From " & dsthuoc_kho_key & " Where id > " & lim & " Order by id"
+            Using reader As IDataReader = rcmd.ExecuteReader
+                While reader.Read
+                    underLim = CLng(reader("id"))
+                    If Not codes.Contains(reader("mathuoc_key").ToString) Then codes.Add(reader("mathuoc_key").ToString)
+                End While
+            End Using
             If codes.Count > 0 Then
                 Dim dg As Object
                 If db.typeDB = "mysql" Then dg = New MySql.Data.MySqlClient.MySqlDataAdapter Else dg = New OleDb.OleDbDataAdapter
-                cmd.CommandText = "SELECT * FROM " & dsthuoc_kho & " WHERE del is null and mathuoc in (Select mathuoc_key From " & dsthuoc_kho_key & " Where id > " & lim & " and id <= " & underLim & ")"
-                dg.SelectCommand = cmd
+                rcmd.CommandText = "SELECT * FROM " & dsthuoc_kho & " WHERE del is null and mathuoc in (Select mathuoc_key From " & dsthuoc_kho_key & " Where id > " & lim & " and id <= " & underLim & ")"
+                dg.SelectCommand = rcmd
                 dg.Fill(fresh)
                 dg.Dispose()
             End If
         Catch ex As Exception
-            If dtreader IsNot Nothing Then dtreader.Close()
             codes.Clear()
         End Try
+        rcmd.Dispose()
         _onlyOneConnect = 0
         Try
             BeginInvoke(New Action(Sub() ApplyRefresh(codes, fresh)))
