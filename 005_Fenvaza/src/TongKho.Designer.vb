@@ -180,6 +180,8 @@ Partial Class TongKho
         Me.DGV.Name = "DGV"
         Me.DGV.ReadOnly = True
         Me.DGV.RowHeadersVisible = False
+        ' Rows high enough for the 12 pt cells: Mono draws no text that does not fit its row.
+        Me.DGV.RowTemplate.Height = 24
         Me.DGV.Size = New System.Drawing.Size(644, 257)
         Me.DGV.TabIndex = 10
         '
