@@ -273,11 +273,11 @@ Public Class frmMenuNhom
         If act = "change" Then
             Wlog.sqllog1 = "INSERT INTO WriteLog(date_change, name, old_value, new_value, method, user_do, db) VALUES "
             ReDim Wlog.sqllog2(0)
-            Wlog.sqllog2(0) = "(@date_change, @name, @old_value, @new_value, 2, @user_do, @db)"
+            Wlog.sqllog2(0) = "(?, ?, ?, ?, 2, ?, ?)"
         ElseIf act = "add" Then
             Wlog.sqllog1 = "INSERT INTO WriteLog(date_change, name, new_value, method, user_do, db) VALUES "
             ReDim Wlog.sqllog2(0)
-            Wlog.sqllog2(0) = "(@date_change, @name, @new_value, 2, @user_do, @db)"
+            Wlog.sqllog2(0) = "(?, ?, ?, 2, ?, ?)"
         End If
         Wlog.sqllog1 = Wlog.sqllog1 & Wlog.sqllog2(0)
         Connecting.cmd.CommandText = Wlog.sqllog1
@@ -296,11 +296,13 @@ Public Class frmMenuNhom
     Private Sub addLogParameters()
         Connecting.cmd.Parameters.Clear()
         ' The date is passed as text in "yyyy-MM-dd HH:mm:ss" form; If(..., "") turns unset Shared
-        ' fields into empty strings.
+        ' fields into empty strings. The placeholders are positional "?" (MySql.Data refuses named ones
+        ' on the shared cmd after a "?" statement), so only the values the act's row holds are added,
+        ' in its order: no old value when adding, no new value when deleting.
         Connecting.cmd.Parameters.AddWithValue("@date_change", Format(Now, "yyyy-MM-dd HH:mm:ss"))
         Connecting.cmd.Parameters.AddWithValue("@name", If(action, ""))
-        Connecting.cmd.Parameters.AddWithValue("@old_value", If(old_name, ""))
-        Connecting.cmd.Parameters.AddWithValue("@new_value", If(new_name, ""))
+        If act <> "add" Then Connecting.cmd.Parameters.AddWithValue("@old_value", If(old_name, ""))
+        If act <> "delete" Then Connecting.cmd.Parameters.AddWithValue("@new_value", If(new_name, ""))
         Connecting.cmd.Parameters.AddWithValue("@user_do", If(user, ""))
         Connecting.cmd.Parameters.AddWithValue("@db", CInt(d))
     End Sub
@@ -322,7 +324,7 @@ Public Class frmMenuNhom
         If act = "delete" Then
             Wlog.sqllog1 = "INSERT INTO WriteLog(date_change, name, old_value, method, user_do, db) VALUES "
             ReDim Wlog.sqllog2(0)
-            Wlog.sqllog2(0) = "(@date_change, @name, @old_value, 2, @user_do, @db)"
+            Wlog.sqllog2(0) = "(?, ?, ?, 2, ?, ?)"
             Wlog.sqllog1 = Wlog.sqllog1 & Wlog.sqllog2(0)
             Connecting.cmd.CommandText = Wlog.sqllog1
             addLogParameters()

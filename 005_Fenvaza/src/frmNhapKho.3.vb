@@ -78,11 +78,11 @@ Partial Public Class frmNhapKho
   Private Shared sqllogGiaTri As Object()()
 
   ''' <summary>
-  ''' MySQL takes named parameters. OLE DB takes positional "?", so parameters must be added in the
-  ''' same order as their placeholders.
+  ''' Positional "?" for both kinds, so parameters must be added in the same order as their
+  ''' placeholders. MySql.Data refuses named parameters on the shared cmd once it has run a "?"
+  ''' statement, as the rest of the program's SQL does.
   ''' </summary>
   Private Function ThamSo(ByVal ten As String) As String
-    If db.typeDB = "mysql" Then Return "@" & ten
     Return "?"
   End Function
 
@@ -316,7 +316,7 @@ Partial Public Class frmNhapKho
           Next
         ElseIf db.typeDB = "mysql" Then
           cmd.Parameters.Clear()
-          ' Builds one multi-row INSERT. Named parameters from all rows share one collection.
+          ' Builds one multi-row INSERT. The parameters of all rows share one collection, in row order.
           For i As Integer = 1 To sqllog2.Length - 1
             If sqllog2(i) <> "" Then
               sqllog1 = sqllog1 & sqllog2(i) & ","
