@@ -66,8 +66,11 @@ Partial Public Class frmNhapKho
     Private Sub TimerX_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerX.Tick
         If Loading.meOn Or Deleting.meOn Or meOn Then Exit Sub
         ' tstop is cleared when the refresh has been applied, so ticks start no second thread.
-        If tstop Then Exit Sub
+        If tstop Or _onlyOneConnect <> 0 Then Exit Sub
         tstop = True
+        ' The connection is taken here on the form's thread, so a Loading opened after this tick
+        ' waits for the refresh instead of running alongside it.
+        _onlyOneConnect = 1
         AppRefresh = New Threading.Thread(AddressOf GetRefresh)
         AppRefresh.IsBackground = True
         AppRefresh.Start()
@@ -78,9 +81,6 @@ Partial Public Class frmNhapKho
     ''' then has the form's thread merge them into Dsthuoc_kho and drop the rows gone or deleted.
     ''' </summary>
     Private Sub GetRefresh()
-        Do Until _onlyOneConnect = 0
-        Loop
-        _onlyOneConnect = 1
         Dim codes As New List(Of String)
         Dim fresh As New DataTable
         Dim lim As Long = underLim
