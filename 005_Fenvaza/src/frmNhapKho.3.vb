@@ -237,6 +237,9 @@ Partial Public Class frmNhapKho
     If txtDonvi.Text.Length > 10 Then txtDonvi.Text = txtDonvi.Text.Substring(0, 10)
     txtSolo.Text = txtSolo.Text.Trim
     If txtSolo.Text.Length > 20 Then txtSolo.Text = txtSolo.Text.Substring(0, 20)
+    ' The row's edit is opened first: under Mono the first write would otherwise refill every bound
+    ' box from the row, and the entries not yet written would be lost.
+    dtViewKho(kkk).BeginEdit()
     txtTen_hluong.DataBindings.Item(0).WriteValue() ' cập nhật tên, hàm lượng thuốc
     txtThanhphan.DataBindings.Item(0).WriteValue() ' cập nhật thành phần thuốc
     dtViewKho(kkk)("handung") = ngayhandung.DoiNgayThang_input()
