@@ -16,6 +16,9 @@ Public Class StockTests
         NurseWarning.command_to_close = True
         FenvazaApp.Answer = True
         FenvazaApp.Messages.Clear()
+        ' The update reminder asks for a newer version 5 s after a log-in; it is let do so first.
+        Dim remind As frmRemindUpdate = Global.Fenvaza.My.MyProject.Forms.frmRemindUpdate
+        Until(Function() Not remind.Timer1.Enabled, 10000)
     End Sub
 
     Private Shared Function Until(ByVal cond As Func(Of Boolean), Optional ByVal ms As Integer = 30000) As Boolean
@@ -142,6 +145,15 @@ Public Class StockTests
         Assert.Contains(Bang("ListDonNhap"), Function(r) r(1).ToString = "DN07" AndAlso r(3).ToString = nhom)
         Assert.Contains(Bang("ListNgaynhap"), Function(r) CDate(r(0)) = Date.Today AndAlso r(2).ToString = nhom)
         k.TabControl1.SelectedIndex = 0
+
+        ' A rename after the move's statements is logged.
+        MoNhom(k, nhom, k.tabSua)
+        OnShown(Of frmMenuNhom)(Sub(f)
+                                    f.TextBox1.Text = "Vitamin A"
+                                    f.cmdXacNhan.PerformClick()
+                                End Sub)
+        k.DoiTenNhom.PerformClick()
+        Assert.Equal("Vitamin>Vitamin A", Sql("SELECT CONCAT(old_value,'>',new_value) FROM writelog WHERE name='Đổi tên nhóm'"))
 
         ' Delete all ticked, after the password.
         MoNhom(k, nhom, k.tabXoa)
