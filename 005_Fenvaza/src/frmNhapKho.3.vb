@@ -17,7 +17,6 @@ Partial Public Class frmNhapKho
       dtViewKho.RowFilter = "nhom=0 and del is Null"
     End Try
     dgvDSthuoc.AutoGenerateColumns = False
-    dgvDSthuoc.DataSource = dtViewKho
     dgvDSthuoc.Columns("mathuoc").DataPropertyName = dtViewKho.Table.Columns("mathuoc").ColumnName
     dgvDSthuoc.Columns("ten_hluong").DataPropertyName = dtViewKho.Table.Columns("ten_hluong").ColumnName
     dgvDSthuoc.Columns("thanhphan").DataPropertyName = dtViewKho.Table.Columns("thanhphan").ColumnName
@@ -30,6 +29,7 @@ Partial Public Class frmNhapKho
     dgvDSthuoc.Columns("dongia").DataPropertyName = dtViewKho.Table.Columns("dongia").ColumnName
     dgvDSthuoc.Columns("doc").DataPropertyName = dtViewKho.Table.Columns("doc").ColumnName
     dgvDSthuoc.Columns("nhom").DataPropertyName = dtViewKho.Table.Columns("nhom").ColumnName
+    dgvDSthuoc.DataSource = dtViewKho
   End Sub
   Private Sub treeNhomThuoc_NodeMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles treeNhomThuoc.NodeMouseClick
     treeNhomThuoc.SelectedNode = e.Node
@@ -74,14 +74,15 @@ Partial Public Class frmNhapKho
     file.Close()
   End Sub
 
-  Private sqllogGiaTri As Object()()
+  ' Shared, as commisionCapNhatKho reads it on Loading's thread through that thread's own form.
+  Private Shared sqllogGiaTri As Object()()
 
   ''' <summary>
-  ''' MySQL takes named parameters. OLE DB takes positional "?", so parameters must be added in the
-  ''' same order as their placeholders.
+  ''' Positional "?" for both kinds, so parameters must be added in the same order as their
+  ''' placeholders. MySql.Data refuses named parameters on the shared cmd once it has run a "?"
+  ''' statement, as the rest of the program's SQL does.
   ''' </summary>
   Private Function ThamSo(ByVal ten As String) As String
-    If db.typeDB = "mysql" Then Return "@" & ten
     Return "?"
   End Function
 
@@ -236,6 +237,9 @@ Partial Public Class frmNhapKho
     If txtDonvi.Text.Length > 10 Then txtDonvi.Text = txtDonvi.Text.Substring(0, 10)
     txtSolo.Text = txtSolo.Text.Trim
     If txtSolo.Text.Length > 20 Then txtSolo.Text = txtSolo.Text.Substring(0, 20)
+    ' The row's edit is opened first: under Mono the first write would otherwise refill every bound
+    ' box from the row, and the entries not yet written would be lost.
+    dtViewKho(kkk).BeginEdit()
     txtTen_hluong.DataBindings.Item(0).WriteValue() ' cập nhật tên, hàm lượng thuốc
     txtThanhphan.DataBindings.Item(0).WriteValue() ' cập nhật thành phần thuốc
     dtViewKho(kkk)("handung") = ngayhandung.DoiNgayThang_input()
@@ -315,7 +319,7 @@ Partial Public Class frmNhapKho
           Next
         ElseIf db.typeDB = "mysql" Then
           cmd.Parameters.Clear()
-          ' Builds one multi-row INSERT. Named parameters from all rows share one collection.
+          ' Builds one multi-row INSERT. The parameters of all rows share one collection, in row order.
           For i As Integer = 1 To sqllog2.Length - 1
             If sqllog2(i) <> "" Then
               sqllog1 = sqllog1 & sqllog2(i) & ","
