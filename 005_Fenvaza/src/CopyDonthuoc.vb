@@ -47,7 +47,9 @@ Public Class CopyDonthuoc
     End Sub
     Private Sub Observe()
         Do
-            tientrinhBar.Value = i
+            ' Set on the form's thread and only when changed: Mono's ProgressBar repaints on every set of
+            ' Value, and repaints from this thread break Mono's drawing.
+            If tientrinhBar.Value <> i Then Invoke(Sub() tientrinhBar.Value = i)
             If doneRun Then Exit Do
             If runErr Then Exit Do
         Loop

@@ -105,7 +105,9 @@ Public Class Deleting
     End Sub
     Private Sub Observe()
         While True
-            tientrinhBar.Value = i
+            ' Set on the form's thread and only when changed: Mono's ProgressBar repaints on every set of
+            ' Value, and repaints from this thread break Mono's drawing.
+            If tientrinhBar.Value <> i Then Invoke(Sub() tientrinhBar.Value = i)
             If doneRun Then : Exit While
             ElseIf runErr Then : Exit While
             End If

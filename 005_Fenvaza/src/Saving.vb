@@ -134,7 +134,9 @@ Public Class Saving
     ''' </summary>
     Private Sub Observe()
         Do
-            tientrinhBar.Value = i
+            ' Set on the form's thread and only when changed: Mono's ProgressBar repaints on every set of
+            ' Value, and repaints from this thread break Mono's drawing.
+            If tientrinhBar.Value <> i Then Invoke(Sub() tientrinhBar.Value = i)
         Loop Until doneRun OrElse runErr
         Me.Close()
     End Sub
