@@ -57,7 +57,9 @@ Public Class GiamGia
     End Sub
 
     Private Sub GiamGia_Deactivate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        Me.Close()
+        ' Closed after this message: under Mono, Deactivate also comes while btnOK's Close runs, and a
+        ' second Close inside it breaks the MDI parent.
+        BeginInvoke(New MethodInvoker(AddressOf Close))
     End Sub
     Public Sub New()
         InitializeComponent()

@@ -12,7 +12,9 @@ Public Class TimKhachHang
     ''' Closes as soon as it loses focus.
     ''' </summary>
     Private Sub TimKhachHang_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        Me.Close()
+        ' Closed after this message: under Mono, Deactivate also comes while this MDI child's own Close
+        ' runs, and a second Close inside it breaks the MDI parent.
+        BeginInvoke(New MethodInvoker(AddressOf Close))
     End Sub
     Dim dtv As DataView
     Private Sub changeKhach_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles changeKhach.TextChanged

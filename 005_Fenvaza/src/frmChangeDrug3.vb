@@ -7,7 +7,9 @@ Partial Public Class frmChangeDrug3
     ''' Closes whenever focus leaves, so it behaves as a drop-down.
     ''' </summary>
     Private Sub frmChangeDrug_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        Me.Close()
+        ' Closed after this message: under Mono, Deactivate also comes while this MDI child's own Close
+        ' runs, and a second Close inside it breaks the MDI parent.
+        BeginInvoke(New MethodInvoker(AddressOf Close))
     End Sub
 
 #Region "Init Form"
