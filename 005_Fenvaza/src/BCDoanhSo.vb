@@ -1,5 +1,72 @@
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' The sales report: the lines sold (done = 1) from one date to another, as the table tblThuoc of
+''' dtsBCDoanhSo, which Loading "load_doanhso" fills (commissionLoadDoanhSo) on "Xem" and on opening.
+''' </summary>
 Public Class BCDoanhSo
     Inherits Form
-    Friend Sub commissionLoadDoanhSo()
+    ' Shared: Loading calls commissionLoadDoanhSo on its own thread through the default instance.
+    Private Shared frd, tod As Date
+    Friend Shared dtsDoanhSo As New dtsBCDoanhSo
+    Friend WithEvents dpickerFrom As New DateTimePicker With {.Format = DateTimePickerFormat.Custom, .CustomFormat = "dd/MM/yyyy", .Location = New Point(60, 8), .Width = 100}
+    Friend WithEvents dpickerTo As New DateTimePicker With {.Format = DateTimePickerFormat.Custom, .CustomFormat = "dd/MM/yyyy", .Location = New Point(210, 8), .Width = 100}
+    Friend WithEvents btnXem As New Button With {.Text = "Xem", .Location = New Point(330, 7), .Size = New Size(76, 24)}
+    Friend WithEvents DGV As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False}
+
+    Public Sub New()
+        Text = "Báo cáo doanh số"
+        ClientSize = New Size(850, 570)
+        Dim top As New Panel With {.Dock = DockStyle.Top, .Height = 40}
+        top.Controls.AddRange(New Control() {New Label With {.Text = "Từ ngày", .Location = New Point(8, 12), .AutoSize = True}, dpickerFrom,
+                                             New Label With {.Text = "đến", .Location = New Point(175, 12), .AutoSize = True}, dpickerTo, btnXem})
+        Controls.Add(DGV)
+        Controls.Add(top)
     End Sub
+
+    Private Sub BCDoanhSo_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown, btnXem.Click
+        frd = dpickerFrom.Value.Date
+        tod = dpickerTo.Value.Date
+        DGV.DataSource = Nothing
+        Dim ld As New Loading
+        ld.Command = "load_doanhso"
+        ld.RunLoadModal()
+        If catchException() Then Exit Sub
+        DGV.DataSource = dtsDoanhSo.tblThuoc
+    End Sub
+
+    Friend Sub commissionLoadDoanhSo()
+        Try
+            Dim adapterx As Object
+            If db.typeDB = "mysql" Then adapterx = New MySqlDataAdapter Else adapterx = New OleDb.OleDbDataAdapter
+            cmd.CommandText = "SELECT " & dsthuoc_ban & ".stt, " & dsthuoc_ban & ".ngayban, " & dsthuoc_ban & ".hoadonID, " & dsthuoc_kho & ".ten_hluong, " &
+                dsthuoc_kho & ".solo, " & dsthuoc_ban & ".slban, " & dsthuoc_kho & ".donvi, " & dsthuoc_ban & ".thanhtien_thuc, " & dsthuoc_ban & ".nguoiban FROM " &
+                dsthuoc_kho & " RIGHT JOIN " & dsthuoc_ban & " ON " & dsthuoc_kho & ".mathuoc = " & dsthuoc_ban & ".mathuoc WHERE (" &
+                If(db.typeDB = "mysql", "date", "datevalue") & "(" & dsthuoc_ban & ".ngayban) Between ? And ?) AND (" & dsthuoc_ban & ".done=1) ORDER BY " &
+                dsthuoc_ban & ".ngayban, " & dsthuoc_ban & ".stt"
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("@frd", frd)
+            cmd.Parameters.AddWithValue("@tod", tod)
+            adapterx.SelectCommand = cmd
+            dtsDoanhSo.tblThuoc.Clear()
+            adapterx.Fill(dtsDoanhSo.tblThuoc)
+            cmd.Parameters.Clear()
+            adapterx.Dispose()
+        Catch ex As Exception
+            cmd.Parameters.Clear()
+            Loading.runErr = True
+            ErrManagement.Err = ex.Message
+        End Try
+    End Sub
+
+    Private Function catchException() As Boolean
+        Do Until Loading.doneRun = True And Loading.runErr = False
+            If Loading.runErr = True Then
+                MessageBox.Show("ERROR: Lỗi đồng bộ dữ liệu, hãy thực hiện lại!" & vbCrLf & ErrManagement.Err, "Lỗi:", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Me.Close()
+                Return True
+            End If
+        Loop
+        Return False
+    End Function
 End Class
