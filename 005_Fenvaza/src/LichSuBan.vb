@@ -491,7 +491,7 @@ Public Class LichSuBan
             Dim a As Integer = cmd.ExecuteNonQuery()
             ' Zero affected rows means the stored amount or note no longer equals the values this
             ' form read, or the line is gone.
-            If a = 0 Then Loading.agr = "noupdate"
+            If a = 0 Then Loading.agr = "noupdate" Else Loading.agr = ""
         Catch ex As Exception
             Loading.runErr = True
             ErrManagement.Err = ex.Message
