@@ -53,10 +53,10 @@ Public Class Deleting
                     Continue For
                 End If
                 ' Names longer than 45 characters are cut to 45 characters and followed by "...".
-                If med(i).ten_hluong.Length > 45 Then : lbThuoc.Text = med(i).ten_hluong.Substring(0, 45) & "..."
-                Else : lbThuoc.Text = med(i).ten_hluong
+                If med(i).ten_hluong.Length > 45 Then : Invoke(Sub() lbThuoc.Text = med(i).ten_hluong.Substring(0, 45) & "...")
+                Else : Invoke(Sub() lbThuoc.Text = med(i).ten_hluong)
                 End If
-                ChinhLabel()
+                Invoke(New MethodInvoker(AddressOf ChinhLabel))
                 Connecting.cmd.Parameters.Clear()
                 Connecting.cmd.CommandText = "select stt from " & Multi.dsthuoc_ban & " where stt=?"
                 Connecting.cmd.Parameters.AddWithValue("@stt", med(x).stt)
@@ -83,8 +83,8 @@ Public Class Deleting
                 Connecting.cmd.ExecuteNonQuery()
                 i+= 1
             Next
-            lbThuoc.Text = "Hoàn thành..."
-            ChinhLabel()
+            Invoke(Sub() lbThuoc.Text = "Hoàn thành...")
+            Invoke(New MethodInvoker(AddressOf ChinhLabel))
         Catch ex As Exception
             ' The first exception ends the loop. doSaving then returns False, and the message is
             ' stored in ErrManagement.Err.

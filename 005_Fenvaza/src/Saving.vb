@@ -46,6 +46,8 @@ Public Class Saving
         ' it.
         While Connecting._onlyOneConnect <> 0 : End While
         Connecting._onlyOneConnect = 1
+        ' The label and ListThuoc (which the sale window shows) are changed on the form's thread: under
+        ' Mono, changes from this thread break the drawing.
         ' tmp records the last step reached and is written to the log and the error code.
         Dim tmp As Integer
         Try
@@ -60,14 +62,14 @@ Public Class Saving
                 Else : tmp = 5
                     If medicine(i).ShowTen_hluong.Length > 45 Then
                         tmp = 6
-                        lbThuoc.Text = medicine(i).ShowTen_hluong.Substring(0, 45) + "..."
+                        Invoke(Sub() lbThuoc.Text = medicine(i).ShowTen_hluong.Substring(0, 45) + "...")
                         tmp = 7
                     Else : tmp = 8
-                        lbThuoc.Text = medicine(i).ShowTen_hluong
+                        Invoke(Sub() lbThuoc.Text = medicine(i).ShowTen_hluong)
                         tmp = 9
                     End If
                     tmp = 10
-                    ChinhLabel()
+                    Invoke(New MethodInvoker(AddressOf ChinhLabel))
                     tmp = 11
                     Connecting.cmd.CommandText = "Select soluong From " & Multi.dsthuoc_kho & " Where mathuoc=?"
                     Connecting.cmd.Parameters.Clear()
@@ -105,17 +107,17 @@ Public Class Saving
                 End If
             End While
             tmp = 22
-            lbThuoc.Text = "Hoàn thành..."
+            Invoke(Sub() lbThuoc.Text = "Hoàn thành...")
             tmp = 23
-            ChinhLabel()
+            Invoke(New MethodInvoker(AddressOf ChinhLabel))
             tmp = 24
             ' Reloads ListThuoc so the in-memory list shows the new quantities.
-            Connecting.dtSet.Tables("ListThuoc").Clear()
+            Invoke(Sub() Connecting.dtSet.Tables("ListThuoc").Clear())
             tmp = 25
-            Connecting.adapter1.Fill(Connecting.dtSet, "ListThuoc")
+            Invoke(Sub() Connecting.adapter1.Fill(Connecting.dtSet, "ListThuoc"))
             tmp = 26
         Catch ex As Exception
-            Dim E As String = tmp & vbNewLine & medicine(i).sql_new & vbNewLine & medicine(i).sql_update & vbNewLine & ex.Message & vbNewLine & ex.ToString
+            Dim E As String = tmp & vbNewLine & medicine(i)?.sql_new & vbNewLine & medicine(i)?.sql_update & vbNewLine & ex.Message & vbNewLine & ex.ToString
             ErrorRecord(E)
             runErr = True
             ErrManagement.Err = "Mã lỗi: " & tmp & vbNewLine & "Lỗi đã được ghi file, vui lòng gửi file đó về cho tác giả" & vbNewLine & "Đường dẫn file ghi lỗi:" & vbNewLine & My.Application.Info.DirectoryPath & "\Error\LoiGianDoanDuLieu.txt"
