@@ -68,6 +68,10 @@ Public Class FenvazaApp
     Public Sub Dispose() Implements IDisposable.Dispose
         answerer.Dispose()
         web.Dispose()
+        ' Mono finalizes the forms when the test host ends; frmLogin's Dispose calls Application.Exit,
+        ' which disposes the main window and so frmLogin again, without end.
+        GC.SuppressFinalize(Main)
+        GC.SuppressFinalize(Main.fLogin)
     End Sub
 End Class
 
