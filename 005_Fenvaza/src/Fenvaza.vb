@@ -966,7 +966,7 @@ Public Class Fenvaza
             ' addcol picks the low-stock query further down. True compares soluong with each row's
             ' own doc value; False uses the fixed limit of 9.
             If db.add_col_warn(str) = False Then
-                mycmd.CommandText = "SELECT CHARACTER_MAXIMUM_LENGTH FROM(information_schema.columns) WHERE table_name = '" & dsthuoc_kho & "' and column_name='doc'"
+                mycmd.CommandText = "SELECT CHARACTER_MAXIMUM_LENGTH FROM(information_schema.columns) WHERE table_schema=DATABASE() and table_name = '" & dsthuoc_kho & "' and column_name='doc'"
                 Try
                     Dim columcount As Integer = mycmd.ExecuteScalar
                     addcol = False

@@ -267,7 +267,7 @@ Public Class LichSuBan
         If db.fix_ghichu = True Then Exit Sub
         Dim a As Boolean
         If db.typeDB = "mysql" Then
-            cmd.CommandText = "SELECT CHARACTER_MAXIMUM_LENGTH FROM(information_schema.columns) WHERE table_name = '" & dsthuoc_ban & "' and column_name='ghichu'"
+            cmd.CommandText = "SELECT CHARACTER_MAXIMUM_LENGTH FROM(information_schema.columns) WHERE table_schema=DATABASE() and table_name = '" & dsthuoc_ban & "' and column_name='ghichu'"
             Dim ggg As Integer = cmd.ExecuteScalar
             ' When the column is at or below 100 characters, it is altered but the flag is not
             ' set. The next run then reads 120 and sets it.

@@ -294,7 +294,7 @@ Public Class Loading
 
             Case "add_warn_thuoc_mysql"
                 'like mysql
-                Connecting.cmd.CommandText = "SELECT CHARACTER_MAXIMUM_LENGTH FROM(information_schema.columns) WHERE table_name = '" & Multi.dsthuoc_kho & "' and column_name='doc'"
+                Connecting.cmd.CommandText = "SELECT CHARACTER_MAXIMUM_LENGTH FROM(information_schema.columns) WHERE table_schema=DATABASE() and table_name = '" & Multi.dsthuoc_kho & "' and column_name='doc'"
                 Dim res As Integer
                 Try
                     res = CInt(Connecting.cmd.ExecuteScalar)

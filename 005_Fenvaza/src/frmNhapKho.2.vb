@@ -213,7 +213,7 @@ Partial Public Class frmNhapKho
             If db.typeDB = "mysql" Then
                 cmd.CommandText = "SELECT CHARACTER_MAXIMUM_LENGTH" _
                                   + " FROM(information_schema.columns)" _
-                                  + " WHERE table_name = '" + Multi.dsthuoc_kho + "'" _
+                                  + " WHERE table_schema=DATABASE() and table_name = '" + Multi.dsthuoc_kho + "'" _
                                   + " and column_name='mathuoc'"
                 Dim lengx As Integer = cmd.ExecuteScalar
                 ' The column is only ever widened to 15; a column that is already 15 or longer is
