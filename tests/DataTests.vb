@@ -12,7 +12,7 @@ Public Class DataTests
         Me.app = app
         FenvazaApp.Answer = True
         ' The update reminder's check (a Loading, 5 s after log-in) is let end first: Loadings at once wait for each other.
-        WaitFor(Function() Not Global.Fenvaza.My.MyProject.Forms.frmRemindUpdate.Timer1.Enabled AndAlso Connecting._onlyOneConnect = 0)
+        Assert.True(FenvazaApp.Until(Function() Not Global.Fenvaza.My.MyProject.Forms.frmRemindUpdate.Timer1.Enabled AndAlso Connecting._onlyOneConnect = 0))
     End Sub
 
     ''' <summary>An .xlsx of these rows (the first is the header).</summary>
@@ -30,23 +30,15 @@ Public Class DataTests
         Return f
     End Function
 
-    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean))
-        Dim until = Now.AddSeconds(30)
-        Do Until done() OrElse Now > until
-            FenvazaApp.Pump(100)
-        Loop
-        Assert.True(done())
-    End Sub
-
     ''' <summary>ThemMoiTuExcel with the file loaded and checked.</summary>
     Private Function Import(ByVal file As String) As ImportExcel
         app.Main.ThemMoiTuExcel.PerformClick()
         Dim w = app.Main.FImportExcel
-        WaitFor(Function() w.DtsImport.Tables.Contains("tblMathuoc"))
+        Assert.True(FenvazaApp.Until(Function() w.DtsImport.Tables.Contains("tblMathuoc")))
         w.txtfile.Text = file ' as btnFile does after the file dialog
         w.btnLoad.Enabled = True
         w.btnLoad.PerformClick()
-        WaitFor(Function() w.btnCheck.Enabled AndAlso w.Panel2.Enabled)
+        Assert.True(FenvazaApp.Until(Function() w.btnCheck.Enabled AndAlso w.Panel2.Enabled))
         w.btnCheck.PerformClick()
         Return w
     End Function
@@ -55,11 +47,11 @@ Public Class DataTests
     Private Function AddQuantities(ByVal file As String) As ImportExcel2
         app.Main.ThemSLTuExcel.PerformClick()
         Dim w = app.Main.FImportExcel2
-        WaitFor(Function() w.dtv IsNot Nothing)
+        Assert.True(FenvazaApp.Until(Function() w.dtv IsNot Nothing))
         w.txtfile.Text = file ' as btnFile does after the file dialog
         w.btnLoad.Enabled = True
         w.btnLoad.PerformClick()
-        WaitFor(Function() w.btnCheck.Enabled AndAlso w.Panel2.Enabled)
+        Assert.True(FenvazaApp.Until(Function() w.btnCheck.Enabled AndAlso w.Panel2.Enabled))
         w.btnCheck.PerformClick()
         Return w
     End Function
@@ -140,7 +132,7 @@ Public Class DataTests
         Assert.False(File.Exists(Path.Combine(Dir, "medicine.dic")))
         FenvazaApp.Messages.Clear()
         app.Main.DuocDien.PerformClick()
-        WaitFor(Function() app.Main.FDuocDien.IsDisposed)
+        Assert.True(FenvazaApp.Until(Function() app.Main.FDuocDien.IsDisposed))
         Assert.Contains(FenvazaApp.Messages, Function(m) m.StartsWith("File dữ liệu thuốc/biệt dược đã bị xóa"))
     End Sub
 
@@ -183,7 +175,7 @@ Public Class DataTests
         Next
         Try
             w.Show()
-            WaitFor(Function() File.Exists(Path.Combine(Dir, "list.txt")))
+            Assert.True(FenvazaApp.Until(Function() File.Exists(Path.Combine(Dir, "list.txt"))))
         Finally
             For Each f In {"ghichu.txt_101", "huongdan.txt_101"}
                 File.Move(Path.Combine(www, f & ".away"), Path.Combine(www, f))

@@ -53,6 +53,15 @@ Public Class FenvazaApp
         Loop While Now < until
     End Sub
 
+    ''' <summary>Lets the program run until cond holds, for ms milliseconds at the most; gives cond.</summary>
+    Public Shared Function Until(ByVal cond As Func(Of Boolean), Optional ByVal ms As Integer = 30000) As Boolean
+        Dim limit As Date = Now.AddMilliseconds(ms)
+        Do Until cond() OrElse Now > limit
+            Pump(50)
+        Loop
+        Return cond()
+    End Function
+
     Private Sub answerer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles answerer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If TypeOf f Is frmDialog Then

@@ -9,9 +9,7 @@ Public Class FormsTests
     Public Sub New(ByVal app As FenvazaApp)
         Me.app = app
         NurseWarning.nowarning = True
-        Do While Global.Fenvaza.My.MyProject.Forms.frmRemindUpdate.Timer1.Enabled
-            FenvazaApp.Pump(100)
-        Loop
+        FenvazaApp.Until(Function() Not Global.Fenvaza.My.MyProject.Forms.frmRemindUpdate.Timer1.Enabled)
     End Sub
 
     <Fact>
@@ -64,9 +62,7 @@ Public Class FormsTests
 
     ''' <summary>Waits until no Loading of the program runs (its work holds the shared connection).</summary>
     Private Shared Sub Settle()
-        Dim until As Date = Now.AddSeconds(20)
-        Do
-            FenvazaApp.Pump(100)
-        Loop While Now < until AndAlso (Loading.meOn OrElse Connecting._onlyOneConnect <> 0)
+        FenvazaApp.Pump(100)
+        FenvazaApp.Until(Function() Not Loading.meOn AndAlso Connecting._onlyOneConnect = 0, 20000)
     End Sub
 End Class

@@ -15,9 +15,7 @@ Public Class SalesTests
         Me.app = app
         ' As the stock warning's own "no more warnings" box does; the update reminder's first check is waited out.
         NurseWarning.nowarning = True
-        Do While Global.Fenvaza.My.MyProject.Forms.frmRemindUpdate.Timer1.Enabled
-            FenvazaApp.Pump(100)
-        Loop
+        FenvazaApp.Until(Function() Not Global.Fenvaza.My.MyProject.Forms.frmRemindUpdate.Timer1.Enabled)
         FenvazaApp.Answer = True
         FenvazaApp.Messages.Clear()
         FenvazaApp.Sql("DELETE FROM dsthuoc_ban; DELETE FROM dsthuoc_kho; INSERT INTO dsthuoc_kho (mathuoc, ten_hluong, donvi, soluong, handung, solo, dongia, giagoc) VALUES " &

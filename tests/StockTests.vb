@@ -18,16 +18,8 @@ Public Class StockTests
         FenvazaApp.Messages.Clear()
         ' The update reminder asks for a newer version 5 s after a log-in; it is let do so first.
         Dim remind As frmRemindUpdate = Global.Fenvaza.My.MyProject.Forms.frmRemindUpdate
-        Until(Function() Not remind.Timer1.Enabled, 10000)
+        FenvazaApp.Until(Function() Not remind.Timer1.Enabled, 10000)
     End Sub
-
-    Private Shared Function Until(ByVal cond As Func(Of Boolean), Optional ByVal ms As Integer = 30000) As Boolean
-        Dim limit As Date = Now.AddMilliseconds(ms)
-        Do Until cond() OrElse Now > limit
-            FenvazaApp.Pump(50)
-        Loop
-        Return cond()
-    End Function
 
     ''' <summary>Acts once on the program's own prompt of type T when it shows.</summary>
     Private Shared Sub OnShown(Of T As Form)(ByVal act As Action(Of T))
@@ -48,7 +40,7 @@ Public Class StockTests
 
     Private Function Kho() As frmNhapKho
         Dim k As frmNhapKho = Mo(Of frmNhapKho)(app.Main.NhapThuocVatTu)
-        Assert.True(Until(Function() k.dtViewKho IsNot Nothing AndAlso Not k.Timer2.Enabled))
+        Assert.True(FenvazaApp.Until(Function() k.dtViewKho IsNot Nothing AndAlso Not k.Timer2.Enabled))
         Return k
     End Function
 
@@ -138,7 +130,7 @@ Public Class StockTests
         Next
         k.cmbNhom2.SelectedValue = nhom
         k.btnMoveAll.PerformClick()
-        Assert.True(Until(Function() Not k.runChuyen AndAlso Sql("SELECT COUNT(*) FROM dsthuoc_kho WHERE nhom=" & nhom) = "2"))
+        Assert.True(FenvazaApp.Until(Function() Not k.runChuyen AndAlso Sql("SELECT COUNT(*) FROM dsthuoc_kho WHERE nhom=" & nhom) = "2"))
 
         ' The filter tab lists the import date and order code of the group's codes.
         k.TabControl1.SelectedIndex = 1
@@ -166,7 +158,7 @@ Public Class StockTests
                                   f.btnOK.PerformClick()
                               End Sub)
         k.btnDelAll.PerformClick()
-        Assert.True(Until(Function() Not k.runXoa AndAlso Sql("SELECT COUNT(*) FROM dsthuoc_kho WHERE nhom=" & nhom) = "0"))
+        Assert.True(FenvazaApp.Until(Function() Not k.runXoa AndAlso Sql("SELECT COUNT(*) FROM dsthuoc_kho WHERE nhom=" & nhom) = "0"))
         Assert.Equal("2", Sql("SELECT COUNT(*) FROM writelog WHERE method=0 AND code LIKE 'VIT%'"))
     End Sub
 
@@ -223,14 +215,14 @@ Public Class StockTests
     Public Sub StockTotalsByGroupAndTheirReport()
         Them("TKA", "31/12/2099", "4")
         Dim f As TongKho = Mo(Of TongKho)(app.Main.TongKho)
-        Assert.True(Until(Function() f.txtVON.Text <> ""))
+        Assert.True(FenvazaApp.Until(Function() f.txtVON.Text <> ""))
         Assert.Equal(Format(CLng(Sql("SELECT SUM(giagoc*soluong) FROM dsthuoc_kho WHERE del IS NULL")), "N0") & " đ", f.txtVON.Text)
         Assert.Equal(Format(CLng(Sql("SELECT SUM(dongia*soluong) FROM dsthuoc_kho WHERE del IS NULL")), "N0") & " đ", f.txtBAN.Text)
         Assert.Contains("zzChưa phân nhóm", Cot(f.DGV, "nhomthuoc"))
         f.Button1.PerformClick()
-        Assert.True(Until(Function() Connecting.dtSet.Tables("ViewTongKho") IsNot Nothing))
+        Assert.True(FenvazaApp.Until(Function() Connecting.dtSet.Tables("ViewTongKho") IsNot Nothing))
         Dim v As ViewTongKho = Application.OpenForms.OfType(Of ViewTongKho).First
-        Assert.True(Until(Function() v.ReportViewer1.LocalReport.DataSources.Count = 1))
+        Assert.True(FenvazaApp.Until(Function() v.ReportViewer1.LocalReport.DataSources.Count = 1))
         Assert.Equal(Sql("SELECT COUNT(*) FROM dsthuoc_kho WHERE del IS NULL"), Connecting.dtSet.Tables("ViewTongKho").Rows.Count.ToString)
         v.Close() : f.Close()
     End Sub
@@ -266,7 +258,7 @@ Public Class StockTests
         Chon(k, "LSE1", k.tabXoa)
         k.cmdXoa.PerformClick()
         Dim f As LichSuEdit = Mo(Of LichSuEdit)(app.Main.LichSuSuaKho)
-        Assert.True(Until(Function() f.DGVe.Enabled))
+        Assert.True(FenvazaApp.Until(Function() f.DGVe.Enabled))
         ' The price change is listed; the quantity change (method 3) goes to the intake statistics.
         Assert.Contains(Bang("LichSuEdit"), Function(r) r("code").ToString = "LSE1" AndAlso r("new_value").ToString = "1,200")
         Assert.DoesNotContain(Bang("LichSuEdit"), Function(r) r("code").ToString = "LSE1" AndAlso r("field_name").ToString <> "Giá gốc")

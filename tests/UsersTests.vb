@@ -309,8 +309,8 @@ Public Class UsersTests
             adv.Show()
             Dim remind As New frmRemindUpdate With {.MdiParent = app.Main}
             remind.Timer1.Interval = 100 : remind.Timer1.Enabled = True
-            Dim until = Now.AddSeconds(10)
-            Do : FenvazaApp.Pump(100) : Loop Until adv.lbEXP.Text.EndsWith("ngày)") And remind.Visible Or Now > until
+            FenvazaApp.Pump(100)
+            FenvazaApp.Until(Function() adv.lbEXP.Text.EndsWith("ngày)") And remind.Visible, 10000)
             Assert.Equal("Xin chào Nhà thuốc Thử" & vbNewLine & "Thời hạn dùng bản online của bạn từ " & Format(Today, "dd/MM/yyyy") & " đến " & Format(Today.AddDays(30), "dd/MM/yyyy") & " (còn 30 ngày)", adv.lbEXP.Text)
             Assert.Equal("Có 12 người like", adv.txtLike.Text)
             Assert.True(adv.picHelp.Visible)
@@ -329,8 +329,7 @@ Public Class UsersTests
             windownWarning.idle_waring = False
             windownWarning.formWarning = Nothing
             app.Main.Timer3.Interval = 500
-            Dim until = Now.AddSeconds(10)
-            While Not windownWarning.form_on And Now < until : FenvazaApp.Pump(100) : End While
+            FenvazaApp.Until(Function() windownWarning.form_on, 10000)
             Assert.True(windownWarning.ganhethan_ >= 1 And windownWarning.dahethan_ >= 1 And windownWarning.ganhetSL_ >= 1 And windownWarning.dahetSL_ >= 1)
             NurseWarning.command_to_close = True
             FenvazaApp.Pump(1000)
