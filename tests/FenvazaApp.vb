@@ -3,9 +3,9 @@ Imports Fenvaza
 Imports MySql.Data.MySqlClient
 
 ''' <summary>
-''' Starts Fenvaza in the test host as its start does, from a saved configuration (config.bin) whose
-''' usage code names the test database (t_fenvaza, or the variable TEST_DB), made from the program's schema; the HTTP stand-in
-''' serves its web. Dialogs are answered with Answer and their messages kept in Messages.
+''' Starts Fenvaza in the test host as its first start does: no config.bin, so it asks for a usage code (AddCode),
+''' given the code that names the test database (t_fenvaza, or the variable TEST_DB), made from the program's schema;
+''' the HTTP stand-in serves its web. Dialogs are answered with Answer and their messages kept in Messages.
 ''' </summary>
 Public Class FenvazaApp
     Implements IDisposable
@@ -14,17 +14,18 @@ Public Class FenvazaApp
     Public Shared Answer As Boolean = True
     Public Shared ReadOnly Messages As New List(Of String)
     Public ReadOnly Main As Global.Fenvaza.Fenvaza
+    ''' <summary>What the first start showed: AddCode (given the code) and then the log-in window.</summary>
+    Public CodeAsked, LogInShown As Boolean
     Private ReadOnly web As New StandIn
     Private WithEvents answerer As New Timer With {.Interval = 50, .Enabled = True}
 
     Public Sub New()
         Sql("DROP DATABASE IF EXISTS " & Name & "; CREATE DATABASE " & Name & " CHARACTER SET utf8; USE " & Name & "; " &
             IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_Fenvaza", "db", "schema.sql")))
-        Using fs As New IO.FileStream(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "config.bin"), IO.FileMode.Create)
-            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, New Confik(Code, 18))
-        End Using
+        IO.File.Delete(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "config.bin"))
         Main = Global.Fenvaza.My.MyProject.Forms.Fenvaza
         Main.Show()
+        LogInShown = Until(Function() Main.fLogin IsNot Nothing AndAlso Main.fLogin.Visible)
         Login("admin", "abc123")
     End Sub
 
@@ -70,9 +71,11 @@ Public Class FenvazaApp
             ElseIf f.GetType.Name = "MessageBoxForm" Then
                 Messages.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = If(Answer, DialogResult.Yes, DialogResult.No)
-            ElseIf TypeOf f Is Loading AndAlso f.Modal AndAlso f.Visible AndAlso CBool(GetType(Form).GetField("closed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)) Then
-                ' Mono without a window manager refuses a Loading's own Close (from its thread, when done) while another modal dialog is active
-                f.DialogResult = DialogResult.Cancel
+            ElseIf TypeOf f Is AddCode AndAlso f.Visible AndAlso CType(f, AddCode).txtCode.Text = "" Then
+                ' the user types the usage code and confirms it
+                CodeAsked = True
+                CType(f, AddCode).txtCode.Text = Code
+                CType(f, AddCode).cmdXacNhan.PerformClick()
             End If
         Next
     End Sub

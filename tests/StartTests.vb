@@ -10,6 +10,15 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub FirstStartTakesUsageCodeSavesItAndShowsLogIn()
+        Assert.True(app.CodeAsked)
+        Assert.True(app.LogInShown)
+        Using fs As New IO.FileStream(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "config.bin"), IO.FileMode.Open)
+            Assert.Equal(FenvazaApp.Code, CType(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs), Confik).CodeDB.Replace("-", ""))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub StartOpensMySqlFromSavedConfiguration()
         Assert.IsType(Of MySql.Data.MySqlClient.MySqlConnection)(Connecting.con)
         Assert.Equal(ConnectionState.Open, Connecting.con.State)

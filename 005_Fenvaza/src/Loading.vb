@@ -34,7 +34,9 @@ Public Class Loading
         Me.ShowDialog()
     End Sub
 
-    Private Sub Loading_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    ' The work starts once the box is shown: under Mono, Show handles pending calls (as the end of a quick
+    ' work) while it maps the window, and a box ended there breaks its Show.
+    Private Sub Loading_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         meOn = True
         Control.CheckForIllegalCrossThreadCalls = False
         Dim Oberve As Threading.Thread
@@ -63,7 +65,11 @@ Public Class Loading
                 i = i + 1
             End If
         End While
-        Me.Close()
+        ' The work is done: the connection is let go and the box ends on its own thread. Mono refuses a
+        ' Close while another modal form is active, so a modal box ends through its DialogResult and a
+        ' shown one is disposed.
+        Loading_FormClosed(Nothing, Nothing)
+        Invoke(Sub() If Modal Then DialogResult = DialogResult.OK Else Dispose())
     End Sub
 
     Private Sub Loading_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

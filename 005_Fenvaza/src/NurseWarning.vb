@@ -44,8 +44,9 @@ Public Class NurseWarning
         ' Starts 50 px below the working area so the notice rises into view.
         Me.Top = Screen.PrimaryScreen.WorkingArea.Height + 50
         Me.Left = 5
-        ' ShowDialog blocks, so this constructor returns only after the notice closes.
-        Me.ShowDialog()
+        ' Run blocks this (the check's own) thread, so this constructor returns only after the notice
+        ' closes; unlike ShowDialog under Mono, it leaves the main window usable meanwhile.
+        Application.Run(Me)
     End Sub
     Private Sub NurseWarning_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         windownWarning.form_on = True

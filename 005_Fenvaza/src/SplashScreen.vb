@@ -27,8 +27,8 @@ Public NotInheritable Class SplashScreen
             Timer1.Enabled = False
             Me.Close()
         End If
+        ' The first connect's box ends by itself once its work is done, also when it failed.
         If Connecting.con.State = ConnectionState.Open Then
-            loadFormx.Close()
             ProgressBar1.Value = 5
             Timer1.Interval = 1000
         End If
