@@ -109,6 +109,33 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub ImportDropsGroupRowsAndSavesTheDrugRows()
+        FenvazaApp.Messages.Clear()
+        Dim w = Import(Xlsx({"Tên", "TP", "Lô", "ĐV", "SL", "HD", "Gốc", "Bán"},
+                            {"Xgroup Nhom", "", "", "", "", "", "", ""},
+                            {"Xgroup Alpha", "", "A1", "Viên", 10, #5/31/2030#, 500, 800},
+                            {"Xgroup Beta", "", "B1", "Viên", 20, #5/31/2030#, 500, 800}))
+        Assert.Equal("3/3", w.lbTT.Text)
+        w.btnToData.PerformClick()
+        Assert.Equal("Xgroup Alpha:10;Xgroup Beta:20", FenvazaApp.Sql("SELECT GROUP_CONCAT(ten_hluong,':',soluong ORDER BY ten_hluong SEPARATOR ';') FROM dsthuoc_kho WHERE ten_hluong LIKE 'Xgroup%'"))
+        Assert.Contains("Nhập dữ liệu từ file Excel vào hệ thống thành công!", FenvazaApp.Messages)
+        w.Close()
+    End Sub
+
+    <Fact>
+    Public Sub QuantitiesImportAfterTheBadRowsAreDeleted()
+        FenvazaApp.Sql("INSERT INTO dsthuoc_kho (mathuoc,ten_hluong,nhom,donvi,soluong,handung) VALUES ('XBAD1','Xbad One',0,'Viên',1,'2030-01-01'),('XBAD2','Xbad Two',0,'Viên',1,'2030-01-01')")
+        Dim w = AddQuantities(Xlsx({"Tên", "SL", "HD", "Gốc", "Bán"}, {"Xbad One", 2, "", "", ""}, {"Xbad None", 2, "", "", ""}, {"Xbad Two", 3, "", "", ""}))
+        Assert.Equal("2/3", w.lbTT.Text)
+        w.btnDelBad.PerformClick()
+        w.btnCheck.PerformClick()
+        Assert.Equal("2/2", w.lbTT.Text)
+        w.btnToData.PerformClick()
+        Assert.Equal("3,4", FenvazaApp.Sql("SELECT GROUP_CONCAT(soluong ORDER BY mathuoc) FROM dsthuoc_kho WHERE mathuoc LIKE 'XBAD%'"))
+        w.Close()
+    End Sub
+
+    <Fact>
     Public Sub ExportStockCheckGridToExcel()
         FenvazaApp.Sql("INSERT INTO dsthuoc_kho (mathuoc,ten_hluong,nhom,donvi,soluong,handung,solo) VALUES ('XEXP1','Xexp Delta',0,'Hộp',3,'2030-01-01','E1')")
         app.Main.KiemKho.PerformClick()

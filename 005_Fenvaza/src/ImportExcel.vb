@@ -697,7 +697,7 @@ L0:
             ' throws past the last row.
             While checkDGVrecord(i) >= 0
                 If CBool(DGView.Rows(i).Cells("check").Value) = True Then
-                    DGView.Rows.RemoveAt(i)
+                    DtsImport.Tables("tblImport").Rows.Remove(CType(DGView.Rows(i).DataBoundItem, DataRowView).Row)
                 Else
                     i += 1
                 End If
@@ -763,7 +763,7 @@ L0:
             Dim i As Integer = 0
             While checkDGVbad(i) >= 0
                 If DGView.Rows(i).Cells("status").Value = "Bad" Then
-                    DGView.Rows.RemoveAt(i)
+                    DtsImport.Tables("tblImport").Rows.Remove(CType(DGView.Rows(i).DataBoundItem, DataRowView).Row)
                 Else
                     i += 1
                 End If
@@ -805,11 +805,11 @@ L0:
         If frmDialog.ynValue = False Then Exit Sub
         'bo cac dong co Mathuoc= '------>
         Dim iRow As Integer = 0
-        ' Header rows are dropped here. Removing a bound grid row deletes it from tblImport, so
-        ' the row count below excludes them.
+        ' Header rows are dropped here, from tblImport that the grid shows (under Mono the grid's
+        ' RemoveAt leaves the table's row), so the row count below excludes them.
         While iRow <= DGView.RowCount - 1
             If DGView.Rows(iRow).Cells("mathuoc").Value = "------>" Then
-                DGView.Rows.RemoveAt(iRow)
+                DtsImport.Tables("tblImport").Rows.Remove(CType(DGView.Rows(iRow).DataBoundItem, DataRowView).Row)
             Else
                 iRow += 1
             End If

@@ -542,7 +542,7 @@ Done:
         ' The index does not advance after a removal, because the next row moves into position i.
         Do While checkDGVrecord(i) >= 0
             If DGView.Rows(i).Cells("check").Value Then
-                DGView.Rows.RemoveAt(i)
+                DtsImport.Tables("tblImport2").Rows.Remove(CType(DGView.Rows(i).DataBoundItem, DataRowView).Row)
             Else
                 i += 1
             End If
@@ -611,7 +611,7 @@ check:
         ' Same delete loop as for selected rows, but it removes rows whose status is Bad.
         Do While checkDGVbad(i) >= 0
             If DGView.Rows(i).Cells("status").Value = "Bad" Then
-                DGView.Rows.RemoveAt(i)
+                DtsImport.Tables("tblImport2").Rows.Remove(CType(DGView.Rows(i).DataBoundItem, DataRowView).Row)
             Else
                 i += 1
             End If

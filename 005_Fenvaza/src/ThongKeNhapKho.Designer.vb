@@ -474,7 +474,7 @@ Partial Class ThongKeNhapKho
         Me.Exl1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
         Me.Exl1.Image = My.Resources.Resources.Excel
         Me.Exl1.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Exl1.Location = New System.Drawing.Point(960, 66)
+        Me.Exl1.Location = New System.Drawing.Point(960, 57)
         Me.Exl1.Name = "Exl1"
         Me.Exl1.Size = New System.Drawing.Size(46, 42)
         Me.Exl1.TabIndex = 26
