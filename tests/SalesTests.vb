@@ -133,18 +133,22 @@ Public Class SalesTests
     <Fact>
     Public Sub SalesReportListsTheLinesSoldInTheRange()
         FenvazaApp.Sql("INSERT INTO dsthuoc_ban (ngayban, mathuoc, slban, hoadonID, thanhtien_thuc, nguoiban, done) VALUES " &
-            "(NOW(),'T1',2,'HD.A',2000,'admin',1),(NOW() - INTERVAL 3 DAY,'T2',1,'HD.C',2000,'ban2',1),(NOW(),'T1',1,'HD.D',1000,'admin',0)")
+            "(NOW(),'T1',2,'HD.A',12000,'admin',1),(NOW() - INTERVAL 3 DAY,'T2',1,'HD.C',2000,'ban2',1),(NOW(),'T1',1,'HD.D',1000,'admin',0),(NOW(),'T2',3,'HD.E',6000,'ban2',1)")
         app.Main.BaoCaoDoanhSo.PerformClick()
         FenvazaApp.Pump(1000)
         Dim f = System.Windows.Forms.Application.OpenForms.OfType(Of BCDoanhSo).Single
-        Assert.Equal(1, f.DGV.RowCount)
-        Assert.Equal("Paracetamol 500mg|2|2000|HD.A|admin", String.Join("|", {"ten_hluong", "slban", "thanhtien_thuc", "hoadonID", "nguoiban"}.Select(Function(c) f.DGV.Rows(0).Cells(c).Value)))
+        Assert.Equal(2, f.DGV.RowCount)
+        Assert.Equal("Paracetamol 500mg|2|12,000|HD.A|admin", String.Join("|", {"ten_hluong", "slban", "thanhtien_thuc", "hoadonID", "nguoiban"}.Select(Function(c) f.DGV.Rows(0).Cells(c).FormattedValue)))
+        Assert.Equal("Thành tiền", f.DGV.Columns("thanhtien_thuc").HeaderText)
+        Assert.Equal("18,000 đ", f.txtBAN.Text)
         f.dpickerFrom.Value = Now.AddDays(-5)
         f.dpickerTo.Value = Now.AddDays(-1)
         f.btnXem.PerformClick()
         FenvazaApp.Pump(500)
         Assert.Equal(1, f.DGV.RowCount)
         Assert.Equal("HD.C", f.DGV.Rows(0).Cells("hoadonID").Value)
+        Assert.StartsWith(Now.AddDays(-3).ToString("dd/MM/yyyy "), CStr(f.DGV.Rows(0).Cells("ngayban").FormattedValue))
+        Assert.Equal("2,000 đ", f.txtBAN.Text)
         f.Close()
     End Sub
 
@@ -191,6 +195,19 @@ Public Class SalesTests
         FenvazaApp.Pump(500)
         Assert.Equal("0", Q("SELECT COUNT(*) FROM donkesan"))
         f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PrescriptionsOpenAgainAfterTheWindowIsClosed()
+        FenvazaApp.Sql("DELETE FROM donkesan; INSERT INTO donkesan (stt, tenbenh, dtuong, thuoc1, sluong1) VALUES (1,'Ho (TE)',2,'T2','1'),(2,'Sot (NL)',1,'T1','2')")
+        For i = 1 To 2
+            app.Main.DonThuoc.PerformClick()
+            FenvazaApp.Pump(1000)
+            Dim f = app.Main.FDonThuoc
+            Assert.False(f.IsDisposed)
+            Assert.Equal(2, f.cmbDonThuoc.Items.Count)
+            f.Close()
+        Next
     End Sub
 
     <Fact>

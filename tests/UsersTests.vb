@@ -227,6 +227,17 @@ Public Class UsersTests
         Assert.True(CType(item("menuQuaythuoc2"), ToolStripMenuItem).Checked)
         Assert.Equal("Dsthuoc_kho1", Multi.dsthuoc_kho)
         Assert.True(Said("Đã thay đổi cơ sở dữ liệu!!!"))
+        ' the new counter's shop info is saved without a restart, and read back by the window
+        app.Main.ThôngTinCửaHàngToolStripMenuItem.PerformClick()
+        Dim shop = Child(Of ThongTinCuaHang)()
+        shop.txtTen.Text = "Quầy B"
+        AnswerCheckPass("abc123")
+        shop.btnCapNhat.PerformClick()
+        shop.Close()
+        Assert.Equal("Quầy B", FenvazaApp.Sql("SELECT tenCuaHang FROM dsquaythuoc WHERE `order`=2"))
+        app.Main.ThôngTinCửaHàngToolStripMenuItem.PerformClick()
+        Assert.Equal("Quầy B", Child(Of ThongTinCuaHang)().txtTen.Text)
+        Child(Of ThongTinCuaHang)().Close()
         app.Main.EditMenuItem.PerformClick()
         f = Child(Of SelectDB)()
         f.ListBox1.SelectedIndex = 1 : f.btnAn.PerformClick()

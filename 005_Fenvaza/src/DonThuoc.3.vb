@@ -197,6 +197,8 @@ Partial Public Class DonThuoc
         If Not cmdx Is Nothing Then cmdx.Dispose()
         ' The drug-change window is closed together with this form.
         If Not frmChange Is Nothing Then frmChange.Close()
+        ' The shared tables are let go, so the next window's reload does not run this closed one's handlers.
+        cmbDonThuoc.DataSource = Nothing : DGV2.DataSource = Nothing : DGV.DataSource = Nothing : listDulieu.DataSource = Nothing
     End Sub
 
     Private Sub cmbDonThuoc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDonThuoc.SelectedIndexChanged

@@ -102,6 +102,8 @@ UpdateList:
         Multi.mtp.dbSelected(2, m) = "menuQuaythuoc" & Multi.mtp.dbSelected(3, m)
         Multi.mtp.dbSelected(4, m) = "0"
         Multi.mtp.dbSelected(5, m) = "0"
+        ' Shop name, address and phone start empty, as frmLogin reads them for a new counter.
+        Multi.mtp.dbSelected(6, m) = "" : Multi.mtp.dbSelected(7, m) = "" : Multi.mtp.dbSelected(8, m) = ""
         ListBox1.Items.Add(Multi.mtp.dbSelected(1, m))
         ' List index and counter id are taken to be the same here.
         ListBox1.SelectedIndex = m
