@@ -65,11 +65,10 @@ Public Class Loading
                 i = i + 1
             End If
         End While
-        ' The work is done: the connection is let go and the box ends on its own thread. Mono refuses a
-        ' Close while another modal form is active, so a modal box ends through its DialogResult and a
-        ' shown one is disposed.
-        Loading_FormClosed(Nothing, Nothing)
-        Invoke(Sub() If Modal Then DialogResult = DialogResult.OK Else Dispose())
+        ' The work is done: the box ends on its own thread and lets the connection go. Mono refuses a
+        ' Close while another modal form is active, so a modal box ends through its DialogResult (its
+        ' FormClosed follows) and a shown one is disposed.
+        Invoke(Sub() If Modal Then DialogResult = DialogResult.OK Else Loading_FormClosed(Nothing, Nothing) : Dispose())
     End Sub
 
     Private Sub Loading_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
