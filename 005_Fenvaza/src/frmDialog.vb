@@ -39,7 +39,14 @@ Public Class frmDialog
         Controls.Add(lbMessage)
         Controls.Add(panel)
         inow = False
-        ynValue = ShowDialog() = DialogResult.Yes
+        ' A worker thread's message (the end of a move or a delete) is shown on the program's own thread:
+        ' under Mono a dialog run on a worker draws alongside the main window and corrupts the drawing library.
+        Dim main As Form = If(Application.OpenForms.Count > 0, Application.OpenForms(0), Nothing)
+        If main IsNot Nothing AndAlso main.InvokeRequired Then
+            ynValue = CBool(main.Invoke(Function() ShowDialog() = DialogResult.Yes))
+        Else
+            ynValue = ShowDialog() = DialogResult.Yes
+        End If
     End Sub
 
     Private Sub btnNow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNow.Click
