@@ -14,8 +14,9 @@ Public Class FenvazaApp
     Public Shared Answer As Boolean = True
     Public Shared ReadOnly Messages As New List(Of String)
     Public ReadOnly Main As Global.Fenvaza.Fenvaza
-    ''' <summary>What the first start showed: AddCode (given the code) and then the log-in window.</summary>
+    ''' <summary>What the first start showed: AddCode (given a wrong code, then the code into the same window) and then the log-in window.</summary>
     Public CodeAsked, LogInShown As Boolean
+    Private codeWindow As AddCode
     Private ReadOnly web As New StandIn
     Private WithEvents answerer As New Timer With {.Interval = 50, .Enabled = True}
 
@@ -72,10 +73,11 @@ Public Class FenvazaApp
                 Messages.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = If(Answer, DialogResult.Yes, DialogResult.No)
             ElseIf TypeOf f Is AddCode AndAlso f.Visible AndAlso CType(f, AddCode).txtCode.Text = "" Then
-                ' the user types the usage code and confirms it
-                CodeAsked = True
-                CType(f, AddCode).txtCode.Text = Code
-                CType(f, AddCode).cmdXacNhan.PerformClick()
+                ' the user types a wrong code and confirms it; once it is refused, the usage code into the same window
+                CodeAsked = codeWindow Is f
+                codeWindow = CType(f, AddCode)
+                codeWindow.txtCode.Text = If(CodeAsked, Code, "abc")
+                codeWindow.cmdXacNhan.PerformClick()
             End If
         Next
     End Sub

@@ -10,7 +10,7 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub FirstStartTakesUsageCodeSavesItAndShowsLogIn()
+    Public Sub FirstStartRefusesAWrongCodeThenTakesUsageCodeSavesItAndShowsLogIn()
         Assert.True(app.CodeAsked)
         Assert.True(app.LogInShown)
         Using fs As New IO.FileStream(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "config.bin"), IO.FileMode.Open)

@@ -54,7 +54,6 @@ Partial Class AddCode
         '
         'cmdXacNhan
         '
-        Me.cmdXacNhan.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.cmdXacNhan.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdXacNhan.Location = New System.Drawing.Point(201, 44)
         Me.cmdXacNhan.Name = "cmdXacNhan"

@@ -40,7 +40,7 @@ Public Class AddCode
         loadForm.TopMost = False
         loadForm.RunLoad()
     End Sub
-    Private Function CheckCode() As Boolean
+    Private Shared Function CheckCode() As Boolean
         If Not db.CheckCode() Then
             Dim dlg As New frmDialog("Mã số này không đúng, vui lòng liểm tra lại")
             Loading.runErr = True
@@ -66,7 +66,7 @@ Public Class AddCode
         End If
 
     End Function
-    Friend Sub commissionCheckCode()
+    Friend Shared Sub commissionCheckCode()
         If CheckCode() Then
             Dim file As New FileStream(My.Application.Info.DirectoryPath & "\config.bin", FileMode.Create)
             Dim binary As New Runtime.Serialization.Formatters.Binary.BinaryFormatter

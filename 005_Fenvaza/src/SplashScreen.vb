@@ -20,7 +20,9 @@ Public NotInheritable Class SplashScreen
                 Connecting.connect()
             End If
         End If
-        If Loading.errCon Then AddCode.Show()
+        ' AddCode is shown once, as a dialog: under Mono a dialog within the splash's (its message) leaves a
+        ' modeless form unable to take the focus.
+        If Loading.errCon Then Loading.errCon = False : AddCode.ShowDialog()
         ' This runs before the Open check below, so once the bar reaches 5 the form closes on the
         ' next tick, about 1000 ms later.
         If Me.ProgressBar1.Value = 5 Then
