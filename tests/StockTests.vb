@@ -112,6 +112,25 @@ Public Class StockTests
     End Sub
 
     <Fact>
+    Public Sub IntakeAddSavesWhileStockWarningShows()
+        FenvazaApp.Sql("INSERT INTO dsthuoc_kho (mathuoc,nhom,soluong,handung,doc) VALUES ('SW1',0,20,CURDATE()-INTERVAL 9 DAY,10)")
+        Try
+            NurseWarning.nowarning = False
+            windownWarning.idle_waring = False
+            app.Main.Timer3.Interval = 500
+            Assert.True(FenvazaApp.Until(Function() windownWarning.form_on, 10000))
+            Them("SW2", "31/12/2099", "10")
+            Assert.Equal("10", Sql("SELECT soluong FROM dsthuoc_kho WHERE mathuoc='SW2'"))
+            ' the add closes the warning, and the check's thread, which waited for that, goes on
+            Assert.True(FenvazaApp.Until(Function() windownWarning.idle_waring AndAlso Not windownWarning.form_on, 5000))
+        Finally
+            NurseWarning.nowarning = True
+            NurseWarning.command_to_close = True
+            FenvazaApp.Sql("DELETE FROM dsthuoc_kho WHERE mathuoc LIKE 'SW_'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub IntakeGroupsMoveDeleteAllAndFilterLists()
         Dim k As frmNhapKho = Them("VITC1", "31/12/2099", "20", "DN07")
         Them("VITB1", "31/12/2099", "0")

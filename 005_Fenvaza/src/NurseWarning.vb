@@ -44,9 +44,12 @@ Public Class NurseWarning
         ' Starts 50 px below the working area so the notice rises into view.
         Me.Top = Screen.PrimaryScreen.WorkingArea.Height + 50
         Me.Left = 5
-        ' Run blocks this (the check's own) thread, so this constructor returns only after the notice
-        ' closes; unlike ShowDialog under Mono, it leaves the main window usable meanwhile.
-        Application.Run(Me)
+        ' The program's own thread shows it (a second message loop on this, the check's, thread shares Mono's
+        ' X connection and can hang the main window); this thread waits, so the constructor returns once it closes.
+        Application.OpenForms(0).Invoke(Sub() Show())
+        While Not IsDisposed
+            Threading.Thread.Sleep(100)
+        End While
     End Sub
     Private Sub NurseWarning_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         windownWarning.form_on = True
