@@ -206,8 +206,10 @@ Public Class Exporting
     ''' </summary>
     Private Sub Observe()
         While True
-            tientrinhBar.Value = i
-            txtCells.Text = k
+            ' Set on the form's thread and only when changed: Mono's ProgressBar repaints on every set of
+            ' Value, and repaints from this thread break Mono's drawing.
+            If tientrinhBar.Value <> i Then Invoke(Sub() tientrinhBar.Value = i)
+            If txtCells.Text <> CStr(k) Then Invoke(Sub() txtCells.Text = k)
             If doneRun Then : Exit While
             ElseIf runErr Then : Exit While
             End If

@@ -1086,7 +1086,12 @@ Public Class Fenvaza
         End If
         ' No warning form is created when every count is zero.
         If Not (sr = 0 And NumOutX = 0 And ngh = 0 And num = 0) Then
-            windownWarning.formWarning = New NurseWarning(sr, NumOutX, ngh, num)
+            ' The program's own thread makes and shows it (a form made or shown on this, the check's, thread draws
+            ' beside the main window and breaks Mono's drawing); this thread waits until it closes.
+            Application.OpenForms(0).Invoke(Sub() windownWarning.formWarning = New NurseWarning(sr, NumOutX, ngh, num))
+            While Not windownWarning.formWarning.IsDisposed
+                Thread.Sleep(100)
+            End While
         End If
         windownWarning.idle_waring = True
     End Sub

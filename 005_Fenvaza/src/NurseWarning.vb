@@ -44,12 +44,7 @@ Public Class NurseWarning
         ' Starts 50 px below the working area so the notice rises into view.
         Me.Top = Screen.PrimaryScreen.WorkingArea.Height + 50
         Me.Left = 5
-        ' The program's own thread shows it (a second message loop on this, the check's, thread shares Mono's
-        ' X connection and can hang the main window); this thread waits, so the constructor returns once it closes.
-        Application.OpenForms(0).Invoke(Sub() Show())
-        While Not IsDisposed
-            Threading.Thread.Sleep(100)
-        End While
+        Show()
     End Sub
     Private Sub NurseWarning_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         windownWarning.form_on = True
