@@ -82,6 +82,14 @@ Public Class Loading
         While Connecting._onlyOneConnect <> 0
         End While
         Connecting._onlyOneConnect = 1
+        ' The work runs on the program's own thread: the forms it names (KiemKho.commissionKiemKHo()...) are,
+        ' on this thread, other instances made here, and under Mono their drawing beside the main thread's
+        ' breaks the drawing library (a later paint throws and the program ends).
+        Invoke(New MethodInvoker(AddressOf Work))
+        doneRun = True
+    End Sub
+
+    Private Sub Work()
         Select Case cmdx
             Case "check_code"
                 AddCode.commissionCheckCode()
@@ -389,7 +397,6 @@ Public Class Loading
                 DonThuoc.commissionXoaNhieu()
 
         End Select
-        doneRun = True
     End Sub
 
     Private Sub Loading_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
