@@ -1196,11 +1196,14 @@ Public Class Fenvaza
     End Sub
 
     ''' <summary>
-    ''' Closing the main window is refused while an upload is running.
+    ''' Closing the main window is refused while an upload is running. Otherwise its child windows
+    ''' close with it, as at a log-out: quite is set, and the login window's Dispose leaves the
+    ''' program's end to this close.
     ''' </summary>
     Private Sub Fenvaza_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not FUploadDT Is Nothing Then
             If FUploadDT.onrun = True Then e.Cancel = True
         End If
+        If Not e.Cancel Then quite = True
     End Sub
 End Class

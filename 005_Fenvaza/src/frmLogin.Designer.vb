@@ -12,7 +12,9 @@ Partial Class frmLogin
         Finally
             MyBase.Dispose(disposing)
         End Try
-        Application.Exit()
+        ' Under Mono the main window's close disposes its child windows while it runs; an exit there would
+        ' dispose the main window before the other children have closed.
+        If Not Fenvaza.quite Then Application.Exit()
     End Sub
 
     'Required by the Windows Form Designer
