@@ -198,6 +198,27 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub PrescriptionEditKeepsAdultOrChildAndANewOneStartsOnAdult()
+        FenvazaApp.Sql("DELETE FROM donkesan; INSERT INTO donkesan (stt, tenbenh, dtuong, thuoc1, sluong1) VALUES (1,'Dau dau (TE)',2,'T2','1'),(2,'Sot (NL)',1,'T1','2')")
+        app.Main.DonThuoc.PerformClick()
+        FenvazaApp.Pump(1000)
+        Dim f = app.Main.FDonThuoc
+        f.TabControl1.SelectedIndex = 1
+        For Each stt In {1, 2}
+            f.cmbDonThuoc.SelectedValue = stt
+            FenvazaApp.Pump(200)
+            f.btnUpdate.PerformClick()
+            FenvazaApp.Pump(500)
+        Next
+        Assert.Equal("Dau dau (TE),2;Sot (NL),1", Q("SELECT GROUP_CONCAT(CONCAT_WS(',',tenbenh,dtuong) ORDER BY stt SEPARATOR ';') FROM donkesan"))
+        f.cmbDonThuoc.SelectedValue = 1
+        f.TabControl1.SelectedIndex = 2
+        FenvazaApp.Pump(200)
+        Assert.True(f.NL.Checked)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub PrescriptionsOpenAgainAfterTheWindowIsClosed()
         FenvazaApp.Sql("DELETE FROM donkesan; INSERT INTO donkesan (stt, tenbenh, dtuong, thuoc1, sluong1) VALUES (1,'Ho (TE)',2,'T2','1'),(2,'Sot (NL)',1,'T1','2')")
         For i = 1 To 2

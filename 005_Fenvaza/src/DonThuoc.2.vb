@@ -92,7 +92,7 @@ Partial Public Class DonThuoc
         grNL_TE.Visible = True
         NL.Enabled = True
         TE.Enabled = True
-        NL.Select()
+        NL.Select() : NL.Checked = True
         grpNgayuong.Visible = True
         btnCong.Visible = False
         btnTru.Visible = False

@@ -68,11 +68,11 @@ Partial Public Class DonThuoc
         Dim drRowx As DataRow
 
         ' dtuong 1 selects adult (NL) and 2 selects child (TE). Any other value leaves the radio
-        ' buttons as they were.
+        ' buttons as they were. Under Mono, Select only moves the focus, so the button is ticked too.
         If drRow1("dtuong") = 1 Then
-            NL.Select()
+            NL.Select() : NL.Checked = True
         ElseIf drRow1("dtuong") = 2 Then
-            TE.Select()
+            TE.Select() : TE.Checked = True
         End If
         ngayuong = CInt(txtSongay.Text)
         ' Control suffix i (0..6) maps to column suffix i+1 (1..7). Empty drug slots are skipped
