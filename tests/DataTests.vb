@@ -155,6 +155,33 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub ExportBoxEndsByItselfThoughAnotherModalWindowIsActiveAsItsWorkEnds()
+        Using grid As New Windows.Forms.DataGridView With {.AllowUserToAddRows = False}
+            grid.Columns.Add("a", "A")
+            grid.Rows.Add("x")
+            Dim box As New Exporting(grid, "EndsUnderAMessage")
+            ' Another modal window over the box (a timer's message, say) while the export ends; it is closed once
+            ' the export has ended. Were the box left open, the stuck timer ends it and the test fails.
+            AddHandler box.Shown, Sub()
+                                      Using other As New Windows.Forms.Form, closer As New Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
+                                          AddHandler closer.Tick, Sub() If Exporting.doneRun Then other.Close()
+                                          other.ShowDialog()
+                                      End Using
+                                  End Sub
+            Dim ended = True
+            Using stuck As New Windows.Forms.Timer With {.Interval = 5000, .Enabled = True}
+                AddHandler stuck.Tick, Sub()
+                                           ended = False
+                                           box.DialogResult = Windows.Forms.DialogResult.Cancel
+                                       End Sub
+                Assert.True(box.doSaving())
+            End Using
+            Assert.True(ended)
+            Assert.True(File.Exists(Path.Combine(Dir, "Excels", "EndsUnderAMessage.xlsx")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DrugDictionaryWithoutItsFileSaysSoAndCloses()
         Assert.False(File.Exists(Path.Combine(Dir, "medicine.dic")))
         FenvazaApp.Messages.Clear()

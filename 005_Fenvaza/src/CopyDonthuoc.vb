@@ -53,7 +53,8 @@ Public Class CopyDonthuoc
             If doneRun Then Exit Do
             If runErr Then Exit Do
         Loop
-        Me.Close()
+        ' The box ends on its own thread, through its DialogResult (it is shown modally).
+        Invoke(Sub() DialogResult = DialogResult.OK)
     End Sub
     Private Sub Saving_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = (Keys.F4 Or Keys.Alt) Then
@@ -73,7 +74,8 @@ Public Class CopyDonthuoc
         If runErr Then MsgBox(ErrManagement.Err, MsgBoxStyle.Critical, "Lỗi copy")
     End Sub
 
-    Private Sub CopyDonthuoc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    ' The work starts once the box is shown, as Loading's does: a box ended while Mono shows it breaks its ShowDialog.
+    Private Sub CopyDonthuoc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         meOn = True
         ' i counts copied items, so the bar runs from 0 to Count.
         tientrinhBar.Maximum = listC.Count

@@ -25,7 +25,8 @@ Public Class Deleting
         End If
     End Function
 #Region "Thread"
-    Private Sub Saving_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    ' The work starts once the box is shown, as Loading's does: a box ended while Mono shows it breaks its ShowDialog.
+    Private Sub Saving_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
         meOn = True
         ' i advances once per entry, including skipped entries, so it ends at med.Length.
         tientrinhBar.Maximum = med.Length
@@ -112,7 +113,8 @@ Public Class Deleting
             ElseIf runErr Then : Exit While
             End If
         End While
-        Me.Close()
+        ' The box ends on its own thread, through its DialogResult (it is shown modally).
+        Invoke(Sub() DialogResult = DialogResult.OK)
     End Sub
 #End Region
 

@@ -72,7 +72,8 @@ Public Class Exporting
         Else : Return True
         End If
     End Function
-    Private Sub Saving_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    ' The work starts once the box is shown, as Loading's does: a box ended while Mono shows it breaks its ShowDialog.
+    Private Sub Saving_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
         meOn = True
         ' i holds the zero-based index of the grid row being written, so the last row reaches
         ' RowCount - 1.
@@ -215,7 +216,8 @@ Public Class Exporting
             End If
             Threading.Thread.Sleep(1)
         End While
-        Me.Close()
+        ' The box ends on its own thread, through its DialogResult (it is shown modally).
+        Invoke(Sub() DialogResult = DialogResult.OK)
     End Sub
     ''' <summary>
     ''' Alt+F4 and Escape are swallowed, so the window closes only through the observer.

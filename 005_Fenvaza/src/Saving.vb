@@ -24,7 +24,8 @@ Public Class Saving
         End If
         Return numDone
     End Function
-    Private Sub Saving_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    ' The work starts once the box is shown, as Loading's does: a box ended while Mono shows it breaks its ShowDialog.
+    Private Sub Saving_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         meOn = True
         ' The loop stops once i reaches Length - 1, so this Maximum is exactly where the bar ends.
         tientrinhBar.Maximum = medicine.Length - 1
@@ -140,7 +141,8 @@ Public Class Saving
             ' Value, and repaints from this thread break Mono's drawing.
             If tientrinhBar.Value <> i Then Invoke(Sub() tientrinhBar.Value = i)
         Loop Until doneRun OrElse runErr
-        Me.Close()
+        ' The box ends on its own thread, through its DialogResult (it is shown modally).
+        Invoke(Sub() DialogResult = DialogResult.OK)
     End Sub
 
     Private Sub Saving_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -24,7 +24,8 @@ Public Class SavingImport
         If runErr = True Then Return False
         Return True
     End Function
-    Private Sub Saving_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    ' The work starts once the box is shown, as Loading's does: a box ended while Mono shows it breaks its ShowDialog.
+    Private Sub Saving_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         meOn = True
         ' The loop ends when i reaches Length - 1, so the bar is full exactly when the loop
         ' finishes.
@@ -107,7 +108,8 @@ Public Class SavingImport
             ' Mono's controls may not be drawn from another thread: a changed value is set on the form's.
             If tientrinhBar.Value <> i Then tientrinhBar.Invoke(New MethodInvoker(Sub() tientrinhBar.Value = i))
         Loop While doneRun = False AndAlso runErr = False
-        Me.Close()
+        ' The box ends on its own thread, through its DialogResult (it is shown modally).
+        Invoke(Sub() DialogResult = DialogResult.OK)
     End Sub
     Private Sub Saving_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = (Keys.Alt Or Keys.F4) Then e.Handled = True
