@@ -1,7 +1,8 @@
 Imports System.Threading
 
 Public Class Fenvaza
-    Friend quite As Boolean = False
+    ' Shared: the child windows read it while they close, also after Mono's Application.Exit has disposed this window.
+    Friend Shared quite As Boolean = False
     Friend modex As Integer, userx, passx, namex, allias, emailx As String
     Friend loadMultiData As Boolean = True
     Friend NhapKho As frmNhapKho
