@@ -123,6 +123,7 @@ Public Class GetDATAraw
                     If agrs(i) Is DBNull.Value Then agrs(i) = ""
                 Catch ex As Exception
                     agrs = Nothing
+                    _err = ex.Message
                     Try
                         dtreaderx.Close()
                     Catch
