@@ -190,7 +190,7 @@ Public Class BietDuocTool
             txtTimkiem.Visible = False
             btnActive.Visible = True
             Text = ""
-            Height = 57
+            Top = Top + Height - 57 : Height = 57
             max = False
 
         End If
@@ -201,6 +201,7 @@ Public Class BietDuocTool
 
         ' Runs on every keystroke and needs dtview already assigned. Timer1_Tick assigns it before
         ' it sets this text.
+        If dtview Is Nothing Then Exit Sub
         dtview.RowFilter = "tenthuoc like '*" & ExExcel.TextFilter(txtTimkiem) & "*'"
 
     End Sub
@@ -214,7 +215,7 @@ Public Class BietDuocTool
             ' Going through -1 raises SelectedValueChanged even when row 0 was already selected,
             ' so the details refresh.
             ListBox1.SelectedIndex = -1
-            ListBox1.SelectedIndex = 0
+            If ListBox1.Items.Count > 0 Then ListBox1.SelectedIndex = 0
             e.Handled = True : e.SuppressKeyPress = True
         End If
     End Sub
@@ -229,7 +230,7 @@ Public Class BietDuocTool
         ' Unless allowClose is set, closing is cancelled and the form is only sent back, so it
         ' stays alive for reuse.
         If allowClose Then
-            Close()
+            e.Cancel = False
         Else
             e.Cancel = True
             SendToBack()
