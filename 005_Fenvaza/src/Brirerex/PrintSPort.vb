@@ -39,7 +39,7 @@ Public Class PrintSPort
         Catch ex As Exception
             WriteErr("ex0 " & ex.Message)
             aFile.Close()
-            Return
+            Throw
         End Try
 
         TsP.report1.DataSources.Clear()
