@@ -146,7 +146,7 @@ Module modul_print_reports
             report.Render("Image", deviceInfo, AddressOf CreateStream, warnings)
 
         Catch ex As Exception
-            Dim l As Exception = ex.InnerException
+            Dim l As Exception = ex
             Do Until l Is Nothing
                 MsgBox(l.Message)
                 l = l.InnerException
@@ -164,6 +164,7 @@ Module modul_print_reports
 
         ev.Graphics.FillRectangle(Brushes.White, adjustedRect)
         ev.Graphics.DrawImage(pageImage, adjustedRect)
+        pageImage.Dispose()
         m_currentPageIndex += 1
         ev.HasMorePages = (m_currentPageIndex < m_streams.Count)
 
@@ -177,7 +178,13 @@ Module modul_print_reports
         AddHandler printdoc.PrintPage, AddressOf PrintPage
 
         m_currentPageIndex = 0
-        printdoc.Print()
+        Try
+            printdoc.Print()
+        Finally
+            For Each strm As Stream In m_streams
+                strm.Dispose()
+            Next
+        End Try
 
     End Sub
 
