@@ -100,9 +100,11 @@ oleV6:
                 ElseIf ex.Message.Equals("The 'Microsoft.ACE.OLEDB.12.0' provider is not registered on the local machine.") Then
                     AskBdEngine.ShowDialog()
                     Application.Exit()
+                    Exit Sub
                 ElseIf ex.Message.Equals("Not a valid password.") Then
                     Dim assExit As New frmDialog("Truy cập dữ liệu bị ngăn cấm")
                     Application.Exit()
+                    Exit Sub
                 Else
                     If (Not ex.Message.Substring(0, 14) = "Could not find") Then
                         MessageBox.Show(ex.Message, "Lỗi dữ liệu", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -171,6 +173,7 @@ oleV6:
                     Dim warn As New frmDialog("Tái kết nối thành công! Hãy tiếp tục làm việc.")
                     Return True
                 Else
+                    Return True
                 End If
             Else
             End If
