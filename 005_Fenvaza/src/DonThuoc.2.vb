@@ -151,7 +151,7 @@ Partial Public Class DonThuoc
         ' The per-day amount is taken before the day count changes; reversing the order would
         ' divide by the new count.
         If Not IsNumeric(txtSongay.Text) Then Exit Sub
-        Dim tmp(6) As Integer
+        Dim tmp(6) As Double
 
         '-> Kiểm tra toàn bộ tạo tmp để update qua ngày mới
         Dim i As Integer = 0
@@ -166,9 +166,9 @@ Partial Public Class DonThuoc
                 i += 1
                 Continue While
             End If
-            ' The division gives a Double that is rounded into Integer, e.g. 10 over 3 days gives
-            ' 3 a day, so moving to 4 days gives 12, not 13.
-            tmp(i) = CInt(Me.Controls("vien" & i).Text) / CInt(txtSongay.Text)
+            ' The per-day amount is kept unrounded and only the new count is rounded, e.g. 10 over
+            ' 3 days gives 3.33 a day, so moving to 4 days gives 13.
+            tmp(i) = CDbl(Me.Controls("vien" & i).Text) / CInt(txtSongay.Text)
             i += 1
         End While
 
@@ -189,7 +189,7 @@ Partial Public Class DonThuoc
                 i += 1
                 Continue While
             End If
-            Me.Controls("vien" & i).Text = CInt(txtSongay.Text) * tmp(i)
+            Me.Controls("vien" & i).Text = CInt(CInt(txtSongay.Text) * tmp(i))
             i += 1
         End While
 
@@ -197,7 +197,7 @@ Partial Public Class DonThuoc
 
     Private Sub btnTru_Click(sender As Object, e As EventArgs) Handles btnTru.Click
         If Not IsNumeric(txtSongay.Text) Then Exit Sub
-        Dim tmp(6) As Integer
+        Dim tmp(6) As Double
 
         '-> Kiểm tra toàn bộ tạo tmp để update qua ngày mới
         Dim i As Integer = 0
@@ -210,7 +210,7 @@ Partial Public Class DonThuoc
                 i += 1
                 Continue While
             End If
-            tmp(i) = CInt(Me.Controls("vien" & i).Text) / CInt(txtSongay.Text)
+            tmp(i) = CDbl(Me.Controls("vien" & i).Text) / CInt(txtSongay.Text)
             i += 1
         End While
 
@@ -232,7 +232,7 @@ Partial Public Class DonThuoc
                 i += 1
                 Continue While
             End If
-            Me.Controls("vien" & i).Text = CInt(txtSongay.Text) * tmp(i)
+            Me.Controls("vien" & i).Text = CInt(CInt(txtSongay.Text) * tmp(i))
             i += 1
         End While
     End Sub
