@@ -273,7 +273,11 @@ Partial Public Class DonThuoc
         Dim box As New Loading
         box.Command = "save_don_thuoc"
         box.RunLoadModal()
-        If catchException() Then Return
+        If catchException() Then
+            drRow1.RejectChanges()
+            begin = False
+            Return
+        End If
         ChonDon0()
         ThemDon()
         ClearAll()
