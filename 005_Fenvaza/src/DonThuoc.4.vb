@@ -349,7 +349,8 @@ quit:   Timer2.Enabled = False : btnImport.Enabled = True : timex = 1 : Timer2.I
             Else dtSet.Tables("lstDulieu").Clear()
             dtSet.Tables("lstDulieu").Load(dtreader) : dtreader.Close()
         Catch ex As Exception
-            dtreader.Close() : Loading.runErr = True : ErrManagement.Err = ex.Message : Exit Sub
+            If dtreader IsNot Nothing Then dtreader.Close()
+            Loading.runErr = True : ErrManagement.Err = ex.Message : Exit Sub
         End Try
     End Sub
 
@@ -380,7 +381,7 @@ quit:   Timer2.Enabled = False : btnImport.Enabled = True : timex = 1 : Timer2.I
         ' to land on the right row.
         For i As Integer = 0 To dtSet.Tables("DsDonthuoc_khac").Rows.Count - 1
             Dim s As Integer = 0, phuhop As Integer = 0
-            For j As Integer = 1 To 6
+            For j As Integer = 1 To 7
                 Dim drTen As String = dtSet.Tables("DsDonthuoc_khac").Rows(i)("thuoc" & j).ToString
                 ' A drug counts as matching when its name is a key in DsThuoc_thamchieu. For
                 ' example, 3 of 5 named drugs found gives "3/5", and no named drugs gives "0".
@@ -393,9 +394,8 @@ quit:   Timer2.Enabled = False : btnImport.Enabled = True : timex = 1 : Timer2.I
     Friend Sub commissionGetDonthuocKhac()
         Try
             If dtSet.Tables("DsDonthuoc_khac") IsNot Nothing Then dtSet.Tables("DsDonthuoc_khac").Clear()
-            ' A failed Fill is swallowed here. If the table was never created, setting the key
-            ' below throws, and the outer catch reports it.
-            Try : adapterx1.Fill(dtSet, "DsDonthuoc_khac") : Catch : End Try
+            ' A failed Fill throws here, and the outer catch reports it.
+            adapterx1.Fill(dtSet, "DsDonthuoc_khac")
             ' Makes stt the key so rows of this table can be found with Rows.Find.
             dtSet.Tables("DsDonthuoc_khac").PrimaryKey = New DataColumn() {dtSet.Tables("DsDonthuoc_khac").Columns("stt")}
         Catch ex As Exception
