@@ -9,6 +9,8 @@ Partial Public Class DonThuoc
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntCopy.Click
         If DGV.RowCount = 0 Then Exit Sub
         lsCopy = New List(Of Integer)
+        ' Commits the checkbox being edited so its tick is read.
+        DGV.EndEdit()
         For i As Integer = 0 To DGV.RowCount - 1
             If DGV.Rows(i).Cells("tick").Value = True Then
                 lsCopy.Add(DGV.Rows(i).Cells("stt").Value)
