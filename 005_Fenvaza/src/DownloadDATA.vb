@@ -150,16 +150,16 @@ Public Class DownloadDATA
                 dr_temp_tb_self.Item("giagoc") = dr_temp_tb_to.Item("giagoc")
                 dr_temp_tb_self.Item("tempx") = dr_temp_tb_to.Item("tempx")
                 dr_temp_tb_self.Item("del") = dr_temp_tb_to.Item("del")
-                If Not dr_temp_tb_to.Item("quycach") Is Nothing Then
+                If dr_temp_tb_to.Table.Columns.Contains("quycach") Then
                     dr_temp_tb_self.Item("quycach") = dr_temp_tb_to.Item("quycach")
                 End If
-                If Not dr_temp_tb_to.Item("sodangky") Is Nothing Then
+                If dr_temp_tb_to.Table.Columns.Contains("sodangky") Then
                     dr_temp_tb_self.Item("sodangky") = dr_temp_tb_to.Item("sodangky")
                 End If
-                If Not dr_temp_tb_to.Item("nhacungcap") Is Nothing Then
+                If dr_temp_tb_to.Table.Columns.Contains("nhacungcap") Then
                     dr_temp_tb_self.Item("nhacungcap") = dr_temp_tb_to.Item("nhacungcap")
                 End If
-                If Not dr_temp_tb_to.Item("nhasanxuat") Is Nothing Then
+                If dr_temp_tb_to.Table.Columns.Contains("nhasanxuat") Then
                     dr_temp_tb_self.Item("nhasanxuat") = dr_temp_tb_to.Item("nhasanxuat")
                 End If
 
@@ -282,6 +282,7 @@ id_:
             Return
         End If
         cmddownload.Connection = condownload
+        Try
         ' The file gets numbered copies of the four per-counter tables, from 1 to Count-1.
         ' Position 0 uses the unnumbered tables.
         If Multi.mtp.dbSelected.GetLength(1) > 1 Then
@@ -311,7 +312,6 @@ id_:
         ProgressBar2.Maximum = 3 + DownloadOption.listx.Count * 4
 
         ' The shared tables go first, and Dsquaythuoc is copied before WriteLog.
-        Try
             table_name_on = "Dsquaythuoc"
             table_name_of = "Dsquaythuoc"
             DownDT(sender, e)
@@ -363,6 +363,7 @@ id_:
             _onlyOneConnect = 0
         Catch ex As Exception
             ' On any error the half-written file is deleted so no partial copy is left behind.
+            condownload.Close()
             _onlyOneConnect = 0
             Me.TopMost = False
             MessageBox.Show("Lỗi tải dữ liệu. Hãy đóng cửa sổ này và thực hiện lại" & vbCrLf & table_name_on & ":" & ex.Message)
