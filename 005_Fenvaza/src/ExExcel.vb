@@ -10,12 +10,12 @@ Module ExExcel
         Dim xlw As Excel.Workbook = xla.Workbooks.Add(misValue)
         Dim xls As Excel.Worksheet = xlw.Sheets("Sheet1")
 
+        For colE As Integer = 1 To DGVx.Columns.Count - excColumn
+            xls.Cells(1, colE) = DGVx.Columns(colE - 1).HeaderText
+        Next
         For rowD As Integer = 0 To DGVx.RowCount - 1
             For colD As Integer = 0 To DGVx.ColumnCount - 1 - excColumn
-                For colE As Integer = 1 To DGVx.Columns.Count
-                    xls.Cells(1, colE) = DGVx.Columns(colE - 1).HeaderText
-                    xls.Cells(rowD + 2, colD + 1) = DGVx.Item(colD, rowD).Value.ToString()
-                Next
+                xls.Cells(rowD + 2, colD + 1) = Convert.ToString(DGVx.Item(colD, rowD).Value)
             Next
         Next
         Dim FilePath As String = My.Application.Info.DirectoryPath + "\Excels\" + filesave
@@ -37,6 +37,11 @@ Module ExExcel
         Catch ex As Exception
             MsgBox(ex.Message)
             MessageBox.Show("Không thể lưu file Excel", "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            xlw.Close(False)
+            xla.Quit()
+            releaseObject(xla)
+            releaseObject(xlw)
+            releaseObject(xls)
             Return
         End Try
         xlw.Close()

@@ -86,7 +86,7 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public Sub Close()
+        Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
             Xl.Dispose()
             owner.Closed(Me)
         End Sub
