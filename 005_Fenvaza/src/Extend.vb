@@ -99,9 +99,10 @@ Public Class Extend
         Catch ex As Exception
             Loading.runErr = True
             ErrManagement.Err = ex.Message
+            Return
         End Try
-        ' This runs even if the update above failed, so config.bin can hold a level the database
-        ' did not take.
+        ' This runs only when the update above succeeded, so config.bin holds the level the database
+        ' took.
         db.level_ext = c
         Opt = New ExtendOption(db.level_ext)
         ' FileMode.Create replaces the whole file with the serialized db.
@@ -118,6 +119,7 @@ Public Class Extend
         Catch ex As Exception
             Loading.runErr = True
             ErrManagement.Err = ex.Message
+            Return
         End Try
         db.level_ext = c
         Opt = New ExtendOption(db.level_ext)
