@@ -120,11 +120,12 @@ Module ExtendFunction
     Public Opt As ExtendOption
     Public Opt_ As ExtendOption
     ''' <summary>
-    ''' Returns -1 whenever the query throws, and callers take that as a first run and create the
-    ''' table. An empty result converts to 0.
+    ''' Returns -1 when the query throws (for MySQL, only when the table does not exist), and callers
+    ''' take that as a first run and create the table. Any other MySQL failure keeps the stored level.
+    ''' An empty or NULL result converts to 0.
     ''' </summary>
     Private Function CheckDBExtended() As Integer
-        Dim lv As Integer = 0
+        Dim lv As Object = Nothing
         ' Shares the module-wide cmd and con, so this replaces whatever CommandText was there
         ' before.
         cmd.Connection = con
@@ -132,9 +133,12 @@ Module ExtendFunction
         Try
             lv = cmd.ExecuteScalar
         Catch ex As Exception
+            Dim myEx As MySqlException = TryCast(ex, MySqlException)
+            If db.typeDB = "mysql" AndAlso (myEx Is Nothing OrElse myEx.Number <> 1146) Then Return db.level_ext
             Return -1
         End Try
-        Return lv
+        If lv Is Nothing OrElse IsDBNull(lv) Then Return 0
+        Return CInt(lv)
     End Function
     ''' <summary>
     ''' Rewrites config.bin on every call, even when the level has not changed, and marks db as
