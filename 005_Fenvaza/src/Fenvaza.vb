@@ -90,7 +90,7 @@ Public Class Fenvaza
             ' Add any initialization after the InitializeComponent() call.
             SplashScreen.ShowDialog()
         else
-            Application.Exit()
+            Environment.Exit(1)
         end if
     end sub
     ''' <summary>
@@ -422,7 +422,7 @@ Public Class Fenvaza
     Private Sub TtinPmem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TtinPmem.Click
         Dim aboutForm As New About
         aboutForm.MdiParent = Me
-        About.Show()
+        aboutForm.Show()
 
     End Sub
 
@@ -1010,6 +1010,7 @@ Public Class Fenvaza
                 ReDim Preserve db.add_col_warn(str)
             End If
             Dim countRP As Integer
+            Try
             If db.add_col_warn(str) = False Then
                 ' Zero rows with a non-numeric doc lets the doc-based comparison be used on this
                 ' database.
@@ -1035,11 +1036,15 @@ Public Class Fenvaza
             mycmd.CommandText = "SELECT COUNT(mathuoc) FROM " & dsthuoc_kho & " INNER JOIN " & dsnhomthuoc & " ON " & dsthuoc_kho & ".nhom = " & dsnhomthuoc & ".manhom WHERE handung between #" & Format(Now.Date, "yyyy-MM-dd") & "# and #" & Format(Now.Date.AddMonths(1), "yyyy-MM-dd") & "# AND del Is Null And " & dsthuoc_kho & ".soluong > 0"
             sr = mycmd.ExecuteScalar
 
+            Catch
+                _onlyOneConnect = 0
+                windownWarning.idle_waring = True
+                Exit Sub
+            End Try
         End If
         ' Low stock is 0 < soluong <= limit. With doc = 10, a row holding 5 counts and a row
         ' holding 0 does not; the 0 is counted by the out-of-stock query instead.
         If addcol Then
-            db.add_col_warn(str) = True
             mycmd.CommandText = "SELECT COUNT(mathuoc) FROM " & dsthuoc_kho & " INNER JOIN " & dsnhomthuoc & " ON " & dsthuoc_kho & ".nhom = " & dsnhomthuoc & ".manhom WHERE soluong > 0 and soluong <= doc AND del Is Null"
         Else
             mycmd.CommandText = "SELECT COUNT(mathuoc) FROM " & dsthuoc_kho & " INNER JOIN " & dsnhomthuoc & " ON " & dsthuoc_kho & ".nhom = " & dsnhomthuoc & ".manhom WHERE soluong > 0 and soluong <= 9 AND del Is Null"
@@ -1133,10 +1138,8 @@ Public Class Fenvaza
 
         ' 28800 ticks of 1 s is 8 hours. pstop is set before the ping thread starts, so a later
         ' tick does not start another.
-        If timeout_count = timeout_con Then
-            If timeout_count > timeout_con + 1 Then
-                timeout_count = 0
-            End If
+        If timeout_count >= timeout_con Then
+            timeout_count = 0
             If pstop = False Then
                 pstop = True
                 Pingx = New Thread(AddressOf subPing)
