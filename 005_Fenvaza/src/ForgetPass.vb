@@ -19,7 +19,7 @@ Public Class ForgetPass
         cmd.Connection = con
         cmd.CommandText = "Select password from `User` where User.user=? And User.email_user=?"
         cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("@user", txtUser.Text)
+        cmd.Parameters.AddWithValue("@user", txtUser.Text.Trim)
         cmd.Parameters.AddWithValue("@email", txtEmail.Text.Trim)
         Dim id As String
         Try
