@@ -9,8 +9,9 @@ Public Class GroupByGridxx
 
     Protected Overrides Sub OnCellFormatting(ByVal args As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
         MyBase.OnCellFormatting(args)
-        ' Row 0 has no row above, and IsRepeatedCellValue reads rowIndex - 1.
-        If args.RowIndex = 0 Then Exit Sub
+        ' Skips header cells (index -1) and row 0: row 0 has no row above, and IsRepeatedCellValue
+        ' reads rowIndex - 1.
+        If args.RowIndex < 1 OrElse args.ColumnIndex < 0 Then Exit Sub
         If IsRepeatedCellValue(args.RowIndex, args.ColumnIndex) Then
             If ConfigColumn(args) Then
                 args.Value = String.Empty
