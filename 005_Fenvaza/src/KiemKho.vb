@@ -219,7 +219,7 @@ Public Class KiemKho
                 nameoffile = "DanhSachThuocChuaBan" & txtNgay3.Text & "Ngay"
 
             Case "check_nhapsai"
-                cmd.CommandText = sql_query & "WHERE giagoc > dongia OR dongia = 0"
+                cmd.CommandText = sql_query & "WHERE (giagoc > dongia OR dongia = 0) AND " & dsthuoc_kho & ".del Is Null"
                 nameoffile = "DanhSachNhapSai"
 
             Case Else
