@@ -357,7 +357,7 @@ Public Class LichSuBan
         For i = 0 To cmbUserx.Items.Count - 1
             cmbUser.Items.Add(cmbUserx.Items(i))
         Next
-        cmbUser.SelectedItem = u
+        If u = "%" Then cmbUser.SelectedIndex = 0 Else cmbUser.SelectedItem = u
 
         ShowHistory()
         If DGV.RowCount > 0 Then DGV.FirstDisplayedScrollingRowIndex = 0
@@ -475,6 +475,7 @@ Public Class LichSuBan
             Dim o As Integer = DGV.SelectedRows(0).Index
             Dim l As Integer = DGV.FirstDisplayedScrollingRowIndex
             ShowHistory()
+            If DGV.RowCount = 0 Then Exit Sub
             If o > DGV.RowCount - 1 Then o = DGV.RowCount - 1
             If l > DGV.RowCount - 1 Then l = DGV.RowCount - 1
             DGV.FirstDisplayedScrollingRowIndex = l
@@ -545,7 +546,7 @@ Public Class LichSuBan
 
     Private Sub TimerX_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerX.Tick
         If Loading.meOn = True Or Deleting.meOn = True Then Exit Sub
-        ' tstop is set here and cleared at the end of GetRefresh, so a tick that arrives while a
+        ' tstop is set here and cleared at the end of ApplyRefresh, so a tick that arrives while a
         ' refresh thread is still running starts no second one.
         If tstop = True Then Exit Sub
         If tstop = False Then tstop = True
@@ -557,10 +558,20 @@ Public Class LichSuBan
 
     Private Sub GetRefresh()
         ' Waits until no other work holds the shared cmd and dtreader, then takes them by setting
-        ' _onlyOneConnect to 1. It is released to 0 at the end of this method.
+        ' _onlyOneConnect to 1. It is released to 0 at the end of ApplyRefresh, which runs on the
+        ' UI thread because it reads the filter controls and changes the grid-bound table.
         Do Until _onlyOneConnect = 0
         Loop
         _onlyOneConnect = 1
+        Try
+            Me.Invoke(New MethodInvoker(AddressOf ApplyRefresh))
+        Catch ex As Exception
+            tstop = False
+            _onlyOneConnect = 0
+        End Try
+    End Sub
+
+    Private Sub ApplyRefresh()
         cmd.CommandText = "SELECT " & dsthuoc_ban_key & ".id, " & dsthuoc_ban_key & ".act, " & dsthuoc_ban_key & ".stt_key, " & dsthuoc_ban & ".mathuoc, " & _
                           dsthuoc_kho & ".ten_hluong, " & dsthuoc_kho & ".solo, " & dsthuoc_ban & ".slban, " & dsthuoc_kho & ".donvi, " & _
                           dsthuoc_kho & ".soluong, " & _
@@ -579,6 +590,7 @@ Public Class LichSuBan
                 If underLim < CLng(dtreader("id")) Then underLim = CLng(dtreader("id"))
                 act = dtreader("act").ToString
                 If act = "ADD" Then
+                    If dtreader("ngayban") Is DBNull.Value Then Continue Do
                     If cmbUser.SelectedIndex > 0 Then
                         If dtreader("nguoiban").ToString <> cmbUser.Text Then
                             Continue Do
@@ -610,6 +622,7 @@ Public Class LichSuBan
                     r("hoadonID") = dtreader("hoadonID")
                     tableLSBan.Rows.Add(r)
                 ElseIf act = "UPD" Then
+                    If dtreader("ngayban") Is DBNull.Value Then Continue Do
                     If cmbUser.SelectedIndex > 0 Then
                         If dtreader("nguoiban").ToString <> cmbUser.Text Then
                             Continue Do
