@@ -466,7 +466,7 @@ Public Class LichSuEdit
         If Me.cmbLoc.SelectedIndex = -1 Then Exit Sub
         ' The active text filter is detected from the current RowFilter string. The "code" check
         ' comes first.
-        If dtviewE.RowFilter.IndexOf("code") > -1 Then
+        If dtviewE.RowFilter.StartsWith("code like") Then
             If cmbLoc.SelectedIndex = 0 Then
                 Me.dtviewE.RowFilter = "code like '*" & ExExcel.TextFilter(txtMa) & "*'"
             Else
