@@ -258,7 +258,7 @@ Public Class PhanQuyen
 
         Dim already As Boolean = False
         For Each node As TreeNode In TreeView1.Nodes
-            If node.Text = txtUserNew.Text Then already = True
+            If node.Text.ToLower = txtUserNew.Text.ToLower Then already = True
         Next
         If already = True Then
             Dim dialog As New frmDialog("Tên đăng nhập này trùng với một tên đã tồn tại, hãy trọn tên khác")
