@@ -52,10 +52,11 @@ Public Class SelectDB
             strsql += "/*!50003 CREATE TRIGGER `dsthuoc_kho" & m & "_AFTER_DELETE` AFTER DELETE ON `dsthuoc_kho" & m & "` FOR EACH ROW BEGIN Insert into dsthuoc_kho_key" & m & "(mathuoc_key,act) values(old.mathuoc ,'DEL'); END */; "
         ElseIf Connecting.db.typeDB = "oledb" Then
             ' Waits until no other OLE DB command is running, then claims the shared connection.
-            ' The flag is cleared only after the last insert below.
+            ' The flag is cleared once the commands below have finished or one of them has failed.
             While Connecting._onlyOneConnect <> 0
             End While
             Connecting._onlyOneConnect = 1
+            Try
             'tb thuốc bán
             strsql = "CREATE TABLE `Dsthuoc_ban" & m & "` (`stt` AUTOINCREMENT,`ngayban` timestamp,`mathuoc` varchar(15),`slban` int,`hoadonID` varchar(25),`ghichu` varchar(50),`thanhtien_thuc` double,`nguoiban` varchar(50),`tienvon` double,`done` int,`nguoimua`  varchar(30),PRIMARY KEY (`stt`)) ;"
             Connecting.cmd.CommandText = strsql
@@ -79,7 +80,9 @@ Public Class SelectDB
             strsql = "Insert into Dsquaythuoc values(" & m + 1 & "," & m & ",'Quầy thuốc số " & m + 1 & "','menuQuaythuoc" & m + 1 & "',0,'','','') "
             Connecting.cmd.CommandText = strsql
             Connecting.cmd.ExecuteNonQuery()
-            Connecting._onlyOneConnect = 0
+            Finally
+                Connecting._onlyOneConnect = 0
+            End Try
             ' The OLE DB tables already exist at this point, so the Loading run is skipped.
             GoTo UpdateList
         End If
