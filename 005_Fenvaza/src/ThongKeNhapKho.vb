@@ -23,7 +23,7 @@ Public Class ThongKeNhapKho
     Private Shared tiengoc1 As Long, tienban1 As Long
     Private Shared tiengoc2 As Long, tienban2 As Long
 
-    Private Sub dpickerFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dpickerFrom.KeyDown
+    Private Sub dpickerFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dpickerFrom.KeyUp
         SetCustomDate1()
     End Sub
 
@@ -33,7 +33,7 @@ Public Class ThongKeNhapKho
     Private Sub dpickerTo_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles dpickerTo.CloseUp
         SetCustomDate2()
     End Sub
-    Private Sub dpickerTo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dpickerTo.KeyDown
+    Private Sub dpickerTo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dpickerTo.KeyUp
         SetCustomDate2()
     End Sub
 
