@@ -24,7 +24,7 @@ Public Class TuDienDuoc
 
         ' The tables live in the shared dcset, so a second open of this form in the same session
         ' skips loading and only rebinds.
-        If dcset.Tables("TuDienDuoc") IsNot Nothing Then
+        If dcset.Tables("TuDienDuoc") IsNot Nothing AndAlso dcset.Tables("BietDuoc") IsNot Nothing Then
 
         Else
             ' biet means BietDuoc is not loaded yet, so both tables are loaded. tho means only
@@ -255,6 +255,9 @@ loadtho:
         ' The query uses *, so these indices follow the TDDUOC column order: 1 is the name, then
         ' properties, indications and contraindications.
         Dim SeekCode As DataRow = dcset.Tables("TuDienDuoc").Rows.Find(lsTudien.SelectedValue)
+        If SeekCode Is Nothing Then
+            Exit Sub
+        End If
         txtTimkiem.Text = lsTudien.Text
         txtTongHop.Text = "......................................................................................................................................" & vbNewLine & _
         SeekCode(1).ToString & vbNewLine & "......................................................................................................................................" & vbNewLine & vbNewLine & _
@@ -272,6 +275,9 @@ loadtho:
         End If
 
         Dim SeekCode2 As DataRow = dcset.Tables("BietDuoc").Rows.Find(lsBietduoc.SelectedValue)
+        If SeekCode2 Is Nothing Then
+            Exit Sub
+        End If
         txtBietDuoc.Text = lsBietduoc.Text
         txtTonghopBD.Text = "......................................................................................................................................" & vbNewLine & _
         "  " & SeekCode2(1).ToString & vbNewLine & "......................................................................................................................................" & vbNewLine
