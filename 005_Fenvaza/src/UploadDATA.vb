@@ -604,7 +604,7 @@ y:
             Next
         End If
 nxt:
-        If valid < 7 + 3 * (n - 1) Then s = "File dữ liệu có dữ liệu không hoàn chỉnh, không thể đưa lên online"
+        If valid < 7 + 4 * (n - 1) Then s = "File dữ liệu có dữ liệu không hoàn chỉnh, không thể đưa lên online"
         Return s
     End Function
     Private Function CheckDB(ByVal dbname As String) As Integer
@@ -770,7 +770,7 @@ logout:
                 If TypeCol = "System.DBNull" Then
                     Buff3Str = "NULL"
                 ElseIf TypeCol = "System.Byte" Or TypeCol = "System.Int16" Or TypeCol = "System.Int32" Or TypeCol = "System.Double" Then
-                    Buff3Str = row(i)
+                    Buff3Str = Convert.ToString(row(i), System.Globalization.CultureInfo.InvariantCulture)
                 ElseIf TypeCol = "System.DateTime" Then
                     Buff3Str = "'" & Format(row(i), "yyyy-MM-dd HH:mm:ss") & "'"
                 Else
