@@ -43,7 +43,6 @@ Public Class frmBanLe
     Private Shared autoRefresh As Boolean
     Private Shared check_autoRefresh As Boolean
     Private tactive As Boolean = True
-    Private AppRefresh As Threading.Thread
     Private tinhlai_tongtien As Boolean
 
     Private Sub txtNhapThuoc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNhapThuoc.KeyDown
@@ -460,6 +459,7 @@ Public Class frmBanLe
             End If
             If CLng(r("soluong")) = 0 Then Label2.Visible = True
         Catch
+            If Not outside Then Return False
 
             ' e here is the Shared array, not an event argument. The controls on FDonThuoc are
             ' named with indx - 1.
@@ -528,11 +528,6 @@ Public Class frmBanLe
         ElseIf CLng(r("soluong")) = 0 Then
             Dim f As frmDialog = New frmDialog("Mặt hàng đã hết, không thể bán")
         Else
-            ' This waits while RefreshBanle on the polling thread is rebuilding tongTien, so both
-            ' do not add to the total at once.
-            While tinhlai_tongtien
-            End While
-
             ' tempx is the working stock for the current sale. It is reset to soluong only when
             ' this code is not yet in the sale, so repeated adds draw from the remainder. For
             ' example, with soluong 10, adding 4 leaves 6, and a further 7 is refused.
@@ -720,7 +715,6 @@ Public Class frmBanLe
         Catch ex As Exception
             Loading.runErr = True
             ErrManagement.Err = ex.Message
-            If Me.catchException Then Exit Sub
         End Try
     End Sub
     Private Sub btnTrade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTrade.Click
@@ -969,14 +963,14 @@ Public Class frmBanLe
             rNew("tempx") = rNew("soluong")
         End If
 
+        Dim rOld As DataRow = dtSet.Tables("ListThuoc").Rows.Find(tableBanLe.Rows(ind)("mathuoc"))
+        rOld("tempx") = CLng(rOld("tempx")) + CLng(tableBanLe.Rows(ind)("slban"))
+
         ' If the new item's remaining stock cannot cover the quantity, the line is kept with
         ' quantity 0.
         If CLng(tableBanLe.Rows(ind)("slban")) > CLng(rNew("tempx")) Then
             tableBanLe.Rows(ind)("slban") = 0
         End If
-
-        Dim rOld As DataRow = dtSet.Tables("ListThuoc").Rows.Find(tableBanLe.Rows(ind)("mathuoc"))
-        rOld("tempx") = CLng(rOld("tempx")) + CLng(tableBanLe.Rows(ind)("slban"))
         tongTien = tongTien - CLng(tableBanLe.Rows(ind)("thanhtien_thuc"))
         rNew("tempx") = CLng(rNew("tempx")) - CLng(tableBanLe.Rows(ind)("slban"))
 
@@ -1451,30 +1445,35 @@ Public Class frmBanLe
     Private Sub RefreshBanle()
         Dim row As DataRow
         Dim i As Integer = 0
+        ' Working stock is rebuilt from soluong, and each line's quantity is taken off below.
+        For Each rb As DataRow In tableBanLe.Rows
+            row = dtSet.Tables("ListThuoc").Rows.Find(rb("mathuoc").ToString)
+            If row IsNot Nothing Then row("tempx") = row("soluong")
+        Next
         ' i is not advanced after RemoveAt, because the next row moves into index i.
         While i <= tableBanLe.Rows.Count - 1
             row = dtSet.Tables("ListThuoc").Rows.Find(tableBanLe.Rows(i)("mathuoc").ToString)
             If row Is Nothing Then
                 Dim f As frmDialog = New frmDialog("Mã thuốc [" & tableBanLe.Rows(i)("mathuoc").ToString & "] đã bị người dùng khác xóa")
-                ' The first change found zeroes tongTien. From then on, each remaining line's
-                ' total is recomputed and added back.
-                If Not tinhlai_tongtien Then tongTien = 0
+                ' The first change found resets tongTien to the total of the lines before it.
+                ' From then on, each remaining line's total is recomputed and added back.
+                If Not tinhlai_tongtien Then tongTien = TongTruoc(i)
                 tinhlai_tongtien = True
                 tableBanLe.Rows.RemoveAt(i)
             ElseIf row("del") IsNot DBNull.Value Then
                 Dim f As frmDialog = New frmDialog("Mã thuốc [" & tableBanLe.Rows(i)("mathuoc").ToString & "] đã bị người dùng khác xóa")
-                If Not tinhlai_tongtien Then tongTien = 0
+                If Not tinhlai_tongtien Then tongTien = TongTruoc(i)
                 tinhlai_tongtien = True
                 tableBanLe.Rows.RemoveAt(i)
             Else
                 If (CLng(tableBanLe.Rows(i)("dongia")) <> CLng(row("dongia"))) Or tinhlai_tongtien Then
-                    If Not tinhlai_tongtien Then tongTien = 0
+                    If Not tinhlai_tongtien Then tongTien = TongTruoc(i)
                     tinhlai_tongtien = True
                     tableBanLe.Rows(i)("dongia") = row("dongia")
                     Dim dagiam As Integer
                     If tableBanLe.Rows(i)("ghichu").ToString <> "" Then
                         Dim giamx() As String = Split(tableBanLe.Rows(i)("ghichu").ToString)
-                        dagiam = CInt(giamx(1))
+                        If giamx.Length > 1 Then dagiam = CInt(giamx(1)) Else dagiam = 0
                     Else
                         dagiam = 0
                     End If
@@ -1497,6 +1496,13 @@ Public Class frmBanLe
         End If
 
     End Sub
+    Private Function TongTruoc(ByVal n As Integer) As Long
+        Dim s As Long = 0
+        For k As Integer = 0 To n - 1
+            s = s + CLng(tableBanLe.Rows(k)("thanhtien_thuc"))
+        Next
+        Return s
+    End Function
     Friend Sub SubLoadThuCong()
         Try
             If Not dtSet.Tables("ListThuoc") Is Nothing Then dtSet.Tables("ListThuoc").Clear()
@@ -1510,20 +1516,16 @@ Public Class frmBanLe
     End Sub
 
     Private Sub TimerX_Tick(sender As System.Object, e As System.EventArgs) Handles TimerX.Tick
-        ' Polling skips while a loader or a save is running, or while an earlier poll thread is
-        ' still working.
-        If Loading.meOn Or Saving.meOn Then Exit Sub
+        ' Polling skips while a loader or a save is running, while the shared connection is in
+        ' use, or while an earlier poll is still working.
+        If Loading.meOn Or Saving.meOn Or _onlyOneConnect <> 0 Then Exit Sub
         If tstop = True Then Exit Sub
         If tstop = False Then
             tstop = True
 
-            ' This lets the background thread reach the form's controls through RefreshBanle,
-            ' which updates the total label and opens dialogs.
-            Control.CheckForIllegalCrossThreadCalls = False
-            AppRefresh = New Threading.Thread(AddressOf GetRefresh)
-
-            AppRefresh.IsBackground = True
-            AppRefresh.Start()
+            ' The poll runs on the UI thread, so RefreshBanle can update the total label and
+            ' open dialogs.
+            GetRefresh()
         End If
     End Sub
 
