@@ -195,6 +195,7 @@ Public Class frmDulieuOffline
             ReDim Preserve result(2, i + 1)
         Loop
         reader.Close()
+        Try
         For j As Integer = 0 To i - 1 Step 1
             If result(0, j) <> "" Then
                 result(1, j) = Encrypt.md5(result(1, j))
@@ -205,6 +206,11 @@ Public Class frmDulieuOffline
                 comm.ExecuteNonQuery()
             End If
         Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Lỗi nhập từ phiên bản cũ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Close()
+            Exit Sub
+        End Try
         conn.Close()
         Dim tell As New frmDialog("Nhập dữ liệu từ phiên bản cũ thành công!!!")
 
