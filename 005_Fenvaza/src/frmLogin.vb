@@ -266,8 +266,8 @@ RETRY:
                         .DuLieuOnline.Enabled = False
                         .DuLieuOffline.Visible = False
                     ElseIf db.typeDB = "oledb" Then
-                        .DuLieuOnline.Enabled = False
-                        .DuLieuOffline.Visible = False
+                        .DuLieuOnline.Visible = False
+                        .DuLieuOffline.Enabled = False
                     End If
                     .mnMorong.Enabled = False
                     If updated Then
