@@ -97,15 +97,15 @@ Partial Public Class frmNhapKho
                 cmbNewNhom.Text = ""
                 TbControl.Visible = False
             Else
-                If Not dtViewKho Is Nothing Then
-                    Me.lbThuocVT.Text = e.Node.Text + " (" + dtViewKho.Count.ToString + ")"
-                Else
-                    Me.lbThuocVT.Text = e.Node.Text
-                End If
                 cmbNewNhom.Text = e.Node.Text
                 newNhom.Text = e.Node.Name
                 If Not dtViewKho Is Nothing Then
                     Me.dtViewKho.RowFilter = "nhom=" + e.Node.Name + " and del is null"
+                End If
+                If Not dtViewKho Is Nothing Then
+                    Me.lbThuocVT.Text = e.Node.Text + " (" + dtViewKho.Count.ToString + ")"
+                Else
+                    Me.lbThuocVT.Text = e.Node.Text
                 End If
                 TbControl.Visible = True
             End If
