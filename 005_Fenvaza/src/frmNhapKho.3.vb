@@ -40,6 +40,7 @@ Partial Public Class frmNhapKho
         dtViewKho.RowFilter = "nhom=-1"
         cmbNewNhom.Text = ""
       Else
+        If Not dtViewKho Is Nothing Then dtViewKho.RowFilter = "nhom=" & e.Node.Name & " and del is null"
         If Not dtViewKho Is Nothing Then
           lbThuocVT.Text = e.Node.Text & " (" & dtViewKho.Count.ToString & ")"
         Else
@@ -47,7 +48,6 @@ Partial Public Class frmNhapKho
         End If
         cmbNewNhom.Text = e.Node.Text
         newNhom.Text = e.Node.Name
-        If Not dtViewKho Is Nothing Then dtViewKho.RowFilter = "nhom=" & e.Node.Name & " and del is null"
       End If
     End If
     Call VitriCheckBox()
@@ -60,10 +60,16 @@ Partial Public Class frmNhapKho
                "`method` byte,`user_do` varchar(50),`db` int,PRIMARY KEY (`stt`)) ;"
     cmd.CommandText = cmdText
     ' A failure here, for example when the table already exists, is ignored and the flag is still
-    ' set.
+    ' set if the table can be read.
     Try
       cmd.ExecuteNonQuery()
     Catch ex As Exception
+      Try
+        cmd.CommandText = "SELECT COUNT(*) FROM WriteLog"
+        cmd.ExecuteScalar()
+      Catch
+        Exit Sub
+      End Try
     End Try
 
     db.fixLog = True
