@@ -342,6 +342,7 @@ Partial Public Class frmNhapKho
       ElseIf Loading.agr = "delete_log" Then
         cmd.Parameters.Clear()
         cmd.CommandText = sqllog1
+        ThemThamSoLog(0)
         Loading.agr = ""
         cmd.ExecuteNonQuery()
       End If

@@ -406,7 +406,7 @@ tao_thuoc:
         '   Thêm hành động vào bảng WriteLog
         sqllog1 = "INSERT INTO WriteLog(date_change, code, name, lot, method, user_do, db) VALUES "
         ReDim sqllog2(0)
-        sqllog2(0) = "('" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "','" & txtMathuoc.Text & "','" & dtViewKho(vi_tri)("ten_hluong").ToString & "','" & dtViewKho(vi_tri)("solo").ToString & "',0,'" & Fenvaza.userx & "'," & CInt(nhomThuoc) & ")"
+        sqllog2(0) = DongLog(0, {Format(Now, "yyyy-MM-dd HH:mm:ss"), txtMathuoc.Text, dtViewKho(vi_tri)("ten_hluong").ToString, dtViewKho(vi_tri)("solo").ToString}, 0, Fenvaza.userx, CInt(nhomThuoc))
         sqllog1 &= sqllog2(0)
         '------------------------------------
         cmd.CommandText = "Select soluong from " & dsthuoc_kho & " Where mathuoc ='" & delMathuoc.Text & "' and del is null"
