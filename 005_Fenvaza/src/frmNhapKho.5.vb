@@ -53,6 +53,8 @@ Partial Public Class frmNhapKho
                     Else
                         cmd.CommandText = "UPDATE " & dsnhomthuoc & " SET tennhom='zzChưa phân nhóm' WHERE manhom=0"
                         cmd.ExecuteNonQuery()
+                        db.fix(3) = True
+                        groupReady = True
                     End If
                 End If
 
