@@ -111,7 +111,7 @@ Partial Public Class frmNhapKho
                 ' moved stay moved.
                 Connecting.adapter2.Update(Connecting.dtSet, "Dsthuoc_kho")
                 ProgressBar1.Value = n
-                demQuet = n + 1
+                demQuet += 1
             Catch ex As Exception
                 ErrManagement.Err = ex.Message
                 Exit For
@@ -120,6 +120,7 @@ Partial Public Class frmNhapKho
         If nhom_thuoc = "" Then nhom_thuoc = "0"
         ' One log row covers the whole batch and is written even after a cancel or an error. The
         ' old value is the label text, including any count suffix.
+        Try
         Wlog.sqllog1 = "INSERT INTO WriteLog(date_change, code, name, lot, field_name, old_value, new_value, method, user_do, db) VALUES('" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "','...','Hàng loạt...','','Nhóm thuốc',?,?,1,?," & CInt(nhom_thuoc) & ")"
         Connecting.cmd.CommandText = Wlog.sqllog1
         Connecting.cmd.Parameters.Clear()
@@ -135,6 +136,9 @@ Partial Public Class frmNhapKho
             Connecting.dtSet.Tables("Dsthuoc_kho").Clear()
             Connecting.adapter2.Fill(Connecting.dtSet, "Dsthuoc_kho")
         End If
+        Catch ex As Exception
+            If ErrManagement.Err = "" Then ErrManagement.Err = ex.Message
+        End Try
 
         Connecting._onlyOneConnect = 0
 
@@ -328,14 +332,14 @@ Partial Public Class frmNhapKho
             TbControl.TabPages.Remove(tabChuyen)
 
             luu_dtview_filter = dtViewKho.RowFilter
-            dtViewKho.RowFilter = "del=2"
 
             palThemthuoc.Visible = False
 
-            ' A node must be selected here. Its key is saved before the tree is cleared.
-            luu_selected_note = treeNhomThuoc.SelectedNode.Name
+            ' The selected node's key, or an empty key when none is selected, is saved before the tree is cleared.
+            luu_selected_note = If(treeNhomThuoc.SelectedNode Is Nothing, "", treeNhomThuoc.SelectedNode.Name)
 
             luu_dtview_filter = dtViewKho.RowFilter
+            dtViewKho.RowFilter = "del=2"
             treeNhomThuoc.Nodes.Clear()
             Dim nxt As TreeNode = New TreeNode("Hạn dùng và số lượng")
             treeNhomThuoc.Nodes.Add(nxt)
