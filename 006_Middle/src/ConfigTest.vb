@@ -19,6 +19,7 @@ Public Class ConfigTest
                     Dim client As New System.Net.WebClient
                     lgMa = client.DownloadString("http://config.example/_mssd/?ms=" & shortcode)
                 Catch ex As Exception
+                    If TryCast(ex, System.Net.WebException)?.Response Is Nothing Then Throw
                 End Try
                 If lgMa.IndexOf("~") > -1 Then
                     lgMa = lgMa.Substring(lgMa.IndexOf("~") + 1)
