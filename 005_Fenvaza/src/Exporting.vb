@@ -144,14 +144,14 @@ Public Class Exporting
 
         ' The outer loop walks grid rows and the inner loop walks grid columns, skipping the last
         ' excColumn columns. Sheet row 1 holds the headers, so grid row 0 goes to sheet row 2.
+        For i As Integer = 1 To DGVx.Columns.Count - excColumn
+            xlWorkSheet.Cells(1, i) = DGVx.Columns(i - 1).HeaderText
+        Next
         For col = 0 To DGVx.RowCount - 1
             i = col
             For row = 0 To DGVx.ColumnCount - 1 - excColumn
                 k = k - 1
-                For i As Integer = 1 To DGVx.Columns.Count
-                    xlWorkSheet.Cells(1, i) = DGVx.Columns(i - 1).HeaderText
-                    xlWorkSheet.Cells(col + 2, row + 1) = DGVx(row, col).Value.ToString()
-                Next
+                xlWorkSheet.Cells(col + 2, row + 1) = Convert.ToString(DGVx(row, col).Value)
             Next
         Next
 
