@@ -135,7 +135,7 @@ RETRY:
         End If
 
         Fenvaza.modex = CInt(l(0))
-        Fenvaza.userx = txtUser.Text.ToLower
+        Fenvaza.userx = txtUser.Text.Trim.ToLower
         Fenvaza.emailx = l(1)
         Fenvaza.namex = l(2)
         Fenvaza.passx = l(3)
