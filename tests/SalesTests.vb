@@ -275,6 +275,42 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub ADrugChangeGivesTheLinesQuantityBackToTheOldDrug()
+        Dim f = OpenBanLe()
+        Add(f, "Para", "3")
+        Add(f, "Para", "2")
+        Add(f, "Vita", "4")
+        ' Drug of the first line -> Vitamin C, of which 1 is left: the line is kept with 0 and its 3 Paracetamol go back.
+        Raise(f.DGV, "OnCellMouseDown", New DataGridViewCellMouseEventArgs(f.DGV.Columns("ten_hluong").Index, 0, 1, 1, New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)))
+        frmBanLe.frm.changeList.SelectedValue = "T2"
+        Raise(frmBanLe.frm.changeList, "OnClick", EventArgs.Empty)
+        Add(f, "Para", "98")
+        Assert.Equal(4, frmBanLe.tableBanLe.Rows.Count)
+        Assert.Equal("108,000 đ", f.lbTongTien.Text)
+        Finish(f)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PricesChangedElsewhereKeepTheOtherLinesInTheTotalAndTheStockLeft()
+        Dim f = OpenBanLe()
+        Add(f, "Para", "3")
+        Add(f, "Vita", "2")
+        ' The poll takes the second line at its new price and keeps the first line's 3000.
+        FenvazaApp.Sql("UPDATE dsthuoc_kho SET dongia = 2500 WHERE mathuoc = 'T2'")
+        Assert.True(FenvazaApp.Until(Function() f.lbTongTien.Text <> "7,000 đ", 10000))
+        Assert.Equal("8,000 đ", f.lbTongTien.Text)
+        ' A second poll leaves 5 - 2 Vitamin C to sell.
+        FenvazaApp.Sql("UPDATE dsthuoc_kho SET dongia = 1200 WHERE mathuoc = 'T1'")
+        Assert.True(FenvazaApp.Until(Function() f.lbTongTien.Text = "8,600 đ", 10000))
+        Add(f, "Vita", "3")
+        Assert.Equal(3, frmBanLe.tableBanLe.Rows.Count)
+        Assert.Equal("16,100 đ", f.lbTongTien.Text)
+        Finish(f)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub ChecksRefuseNoQuantityTooManyExpiredAndSoldOut()
         Dim f = OpenBanLe()
         Add(f, "Vita", "0")
@@ -340,6 +376,10 @@ Public Class SalesTests
         Assert.Equal("T1", Q("SELECT GROUP_CONCAT(mathuoc) FROM dsthuoc_ban"))
         Assert.Equal("7", Q("SELECT soluong FROM dsthuoc_kho WHERE mathuoc='T2'"))
         Assert.Equal("UPD,UPD,DEL", Q("SELECT GROUP_CONCAT(k.act ORDER BY k.id) FROM dsthuoc_ban_key k WHERE k.act<>'ADD' AND k.id > (SELECT MAX(id) FROM dsthuoc_ban_key WHERE act='ADD')"))
+        ' The last line deleted by someone else: the edit is refused and the list reloads empty.
+        FenvazaApp.Sql("DELETE FROM dsthuoc_ban")
+        edit("T1", "4000")
+        Assert.Equal(0, f.DGV.RowCount)
         f.Close()
     End Sub
 End Class

@@ -151,11 +151,16 @@ Public Class StockTests
         k.btnMoveAll.PerformClick()
         Assert.True(FenvazaApp.Until(Function() Not k.runChuyen AndAlso Sql("SELECT COUNT(*) FROM dsthuoc_kho WHERE nhom=" & nhom) = "2"))
 
-        ' The filter tab lists the import date and order code of the group's codes.
+        ' The filter tab lists the import date and order code of the group's codes; with no group
+        ' chosen before it, the list tab comes back with its own filter.
+        MoNhom(k, nhom, k.tabSua)
+        Dim filter0 As String = k.dtViewKho.RowFilter
+        k.treeNhomThuoc.SelectedNode = Nothing
         k.TabControl1.SelectedIndex = 1
         Assert.Contains(Bang("ListDonNhap"), Function(r) r(1).ToString = "DN07" AndAlso r(3).ToString = nhom)
         Assert.Contains(Bang("ListNgaynhap"), Function(r) CDate(r(0)) = Date.Today AndAlso r(2).ToString = nhom)
         k.TabControl1.SelectedIndex = 0
+        Assert.Equal(filter0, k.dtViewKho.RowFilter)
 
         ' A rename after the move's statements is logged.
         MoNhom(k, nhom, k.tabSua)
@@ -227,6 +232,12 @@ Public Class StockTests
         Dim hd As List(Of String) = Cot(f.DV, "mathuoc")
         Assert.Contains("KKEXP", hd) : Assert.DoesNotContain("KKLOW", hd)
         Assert.Equal("Tổng số " & hd.Count & " mặt hàng", f.lbTotal.Text)
+        ' Wrong entries (cost above price) leave out deleted codes.
+        FenvazaApp.Sql("INSERT INTO dsthuoc_kho (mathuoc,nhom,soluong,handung,giagoc,dongia,del) VALUES ('KKSAI',0,5,'2099-12-31',2000,1000,NULL),('KKDEL',0,0,'2099-12-31',2000,1000,1)")
+        f.TabControl1.SelectedTab = f.TabPage4
+        f.btnKiem4.PerformClick()
+        Dim sai As List(Of String) = Cot(f.DV, "mathuoc")
+        Assert.Contains("KKSAI", sai) : Assert.DoesNotContain("KKDEL", sai)
         f.Close()
     End Sub
 

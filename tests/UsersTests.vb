@@ -78,6 +78,19 @@ Public Class UsersTests
         f = Child(Of ChangePass)()
         f.mkcu.Text = "moi1" : f.mkmoi1.Text = "abc123" : f.mkmoi2.Text = "abc123" : f.Button1.PerformClick()
         Assert.Equal(FenvazaApp.Sql("SELECT MD5('abc123')"), FenvazaApp.Sql("SELECT password FROM `user` WHERE `user`='admin'"))
+        ' Logged in with spaces around the name, the change is saved for that user.
+        app.Main.ThoatNguoiDung.PerformClick()
+        LogIn(" admin ", "abc123")
+        Try
+            app.Main.DoiMatKhau.PerformClick()
+            f = Child(Of ChangePass)()
+            f.mkcu.Text = "abc123" : f.mkmoi1.Text = "moi1" : f.mkmoi2.Text = "moi1" : f.Button1.PerformClick()
+            Assert.Equal(FenvazaApp.Sql("SELECT MD5('moi1')"), FenvazaApp.Sql("SELECT password FROM `user` WHERE `user`='admin'"))
+        Finally
+            FenvazaApp.Sql("UPDATE `user` SET password=MD5('abc123') WHERE `user`='admin'")
+            app.Main.ThoatNguoiDung.PerformClick()
+            LogIn("admin", "abc123")
+        End Try
     End Sub
 
     <Fact>
@@ -96,6 +109,11 @@ Public Class UsersTests
             AnswerCheckPass("abc123")
             f.Button1.PerformClick()
             Assert.Equal("5 Nhân viên nv1@pharmacy.example", FenvazaApp.Sql("SELECT CONCAT_WS(' ',mode,ten_user,email_user) FROM `user` WHERE `user`='nv1'"))
+            ' The same name in capitals is taken as the same user.
+            f.txtUserNew.Text = "NV1" : f.txtPass1.Text = "p2" : f.txtPass2.Text = "p2"
+            AnswerCheckPass("abc123")
+            f.Button1.PerformClick()
+            Assert.True(Said("Tên đăng nhập này trùng với một tên đã tồn tại"))
             FenvazaApp.Pump(500)
             f.TabControl1.SelectedTab = f.TabPage1
             Dim node = f.TreeView1.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "nv1")
