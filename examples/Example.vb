@@ -1,4 +1,4 @@
-' The README's examples of 001_ConnectGPP and 006_Middle (not part of Fenvaza):
+' The README's examples of ConnectGPP and Middle (not part of Fenvaza):
 '   http_proxy=http://127.0.0.1:8080 mono examples/bin/Debug/net48/Example.exe gpp    (HTTP stand-in running)
 '   mono examples/bin/Debug/net48/Example.exe middle                                  (local MariaDB, t_middle)
 Imports ConnectGPP

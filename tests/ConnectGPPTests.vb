@@ -1,7 +1,7 @@
 Imports System.Net
 Imports ConnectGPP
 
-' 001_ConnectGPP against the broker of the HTTP stand-in (accounts: stubs/HttpStandIn/broker/users.txt).
+' ConnectGPP against the broker of the HTTP stand-in (accounts: stubs/HttpStandIn/broker/users.txt).
 <Collection("HttpStandIn")>
 Public Class ConnectGPPTests
     Const Usr As String = "nhathuoc1", Pwd As String = "matkhau1", CoSo As String = "CS0001"

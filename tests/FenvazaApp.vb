@@ -22,7 +22,7 @@ Public Class FenvazaApp
 
     Public Sub New()
         Sql("DROP DATABASE IF EXISTS " & Name & "; CREATE DATABASE " & Name & " CHARACTER SET utf8; USE " & Name & "; " &
-            IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_Fenvaza", "db", "schema.sql")))
+            IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "Fenvaza", "db", "schema.sql")))
         IO.File.Delete(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "config.bin"))
         Main = Global.Fenvaza.My.MyProject.Forms.Fenvaza
         Main.Show()

@@ -1,7 +1,7 @@
 Imports Middle
 Imports MySql.Data.MySqlClient
 
-' 006_Middle on its own database t_middle, made here; the shortcode goes through the HTTP stand-in's
+' Middle on its own database t_middle, made here; the shortcode goes through the HTTP stand-in's
 ' config route (stubs/HttpStandIn/www/config.example/_mssd/ms=TMIDDLE).
 <Collection("HttpStandIn")>
 Public Class MiddleTests

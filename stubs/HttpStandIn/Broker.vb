@@ -1,5 +1,5 @@
 ' Broker: the HTTP stand-in's replacement for the drug-data broker and the national service behind it,
-' not part of Fenvaza. It takes the broker's form as 001's DT4Server.MakeData joins it (domain, res,
+' not part of Fenvaza. It takes the broker's form as ConnectGPP's DT4Server.MakeData joins it (domain, res,
 ' action, token, data, _task; not encoded) and answers as the broker does: with the service's raw answer,
 ' "HTTP/1.1 <code> <reason>", a header, a blank line and the JSON. Accounts come from broker/users.txt,
 ' notices from broker/thong_bao.json; what is posted is kept in memory while the stand-in runs.
