@@ -283,35 +283,35 @@ id_:
         End If
         cmddownload.Connection = condownload
         Try
-        ' The file gets numbered copies of the four per-counter tables, from 1 to Count-1.
-        ' Position 0 uses the unnumbered tables.
-        If Multi.mtp.dbSelected.GetLength(1) > 1 Then
-            condownload.Open()
-            For count As Integer = 1 To DownloadOption.listx.Count - 1
-                Dim create_talbe As String = "CREATE TABLE `Dsthuoc_ban" & count & "` (`stt` AUTOINCREMENT,`ngayban` timestamp,`mathuoc` varchar(15),`slban` int,`hoadonID` varchar(25),`ghichu` varchar(120),`thanhtien_thuc` double,`nguoiban` varchar(50),`tienvon` double,`done` int,`nguoimua`  varchar(30),PRIMARY KEY (`stt`)) ;"
-                cmddownload.CommandText = create_talbe
-                cmddownload.ExecuteNonQuery()
+            ' The file gets numbered copies of the four per-counter tables, from 1 to Count-1.
+            ' Position 0 uses the unnumbered tables.
+            If Multi.mtp.dbSelected.GetLength(1) > 1 Then
+                condownload.Open()
+                For count As Integer = 1 To DownloadOption.listx.Count - 1
+                    Dim create_talbe As String = "CREATE TABLE `Dsthuoc_ban" & count & "` (`stt` AUTOINCREMENT,`ngayban` timestamp,`mathuoc` varchar(15),`slban` int,`hoadonID` varchar(25),`ghichu` varchar(120),`thanhtien_thuc` double,`nguoiban` varchar(50),`tienvon` double,`done` int,`nguoimua`  varchar(30),PRIMARY KEY (`stt`)) ;"
+                    cmddownload.CommandText = create_talbe
+                    cmddownload.ExecuteNonQuery()
 
-                create_talbe = "CREATE TABLE `Dsthuoc_kho" & count & "` (`mathuoc` varchar(15),`ten_hluong` varchar(100),`thanhphan` varchar(150),`nhom` int,`donvi` varchar(10),`soluong` int,`handung` datetime,`ngaynhap` timestamp,`solo` varchar(20),`dongia` double,`doc` int,`thongtin` varchar(100),`giagoc` double,`daban` datetime,`tempx` int,`del` int,`quycach` VARCHAR(50),`sodangky` VARCHAR(50),`nhasanxuat` VARCHAR(150),`nhacungcap` VARCHAR(150),PRIMARY KEY (`mathuoc`));"
-                cmddownload.CommandText = create_talbe
-                cmddownload.ExecuteNonQuery()
+                    create_talbe = "CREATE TABLE `Dsthuoc_kho" & count & "` (`mathuoc` varchar(15),`ten_hluong` varchar(100),`thanhphan` varchar(150),`nhom` int,`donvi` varchar(10),`soluong` int,`handung` datetime,`ngaynhap` timestamp,`solo` varchar(20),`dongia` double,`doc` int,`thongtin` varchar(100),`giagoc` double,`daban` datetime,`tempx` int,`del` int,`quycach` VARCHAR(50),`sodangky` VARCHAR(50),`nhasanxuat` VARCHAR(150),`nhacungcap` VARCHAR(150),PRIMARY KEY (`mathuoc`));"
+                    cmddownload.CommandText = create_talbe
+                    cmddownload.ExecuteNonQuery()
 
-                create_talbe = "CREATE TABLE `Dsnhomthuoc" & count & "` (`manhom` int,`tennhom` varchar(30),PRIMARY KEY (`manhom`));"
-                cmddownload.CommandText = create_talbe
-                cmddownload.ExecuteNonQuery()
+                    create_talbe = "CREATE TABLE `Dsnhomthuoc" & count & "` (`manhom` int,`tennhom` varchar(30),PRIMARY KEY (`manhom`));"
+                    cmddownload.CommandText = create_talbe
+                    cmddownload.ExecuteNonQuery()
 
-                create_talbe = "CREATE TABLE `Donkesan" & count & "` ( `stt` int,`tenbenh` varchar(100),`dtuong` int,`thuoc1` varchar(15),`sluong1` varchar(10),`slan1` varchar(5),`svien1` varchar(5),`cdung1` varchar(15),`sdung1` varchar(10),`thuoc2` varchar(15),`sluong2` varchar(10),`slan2` varchar(5),`svien2` varchar(5),`cdung2` varchar(15),`sdung2` varchar(10),`thuoc3` varchar(15),`sluong3` varchar(10),`slan3` varchar(5),`svien3` varchar(5),`cdung3` varchar(15),`sdung3` varchar(10),`thuoc4` varchar(15),`sluong4` varchar(10),`slan4` varchar(5),`svien4` varchar(5),`cdung4` varchar(15),`sdung4` varchar(10),`thuoc5` varchar(15),`sluong5` varchar(10),`slan5` varchar(5),`svien5` varchar(5),`cdung5` varchar(15),`sdung5` varchar(10),`thuoc6` varchar(15),`sluong6` varchar(10),`slan6` varchar(5),`svien6` varchar(5),`cdung6` varchar(15),`sdung6` varchar(10),`thuoc7` varchar(15),`sluong7` varchar(10),`slan7` varchar(5),`svien7` varchar(5),`cdung7` varchar(15),`sdung7` varchar(10),PRIMARY KEY (`stt`));"
-                cmddownload.CommandText = create_talbe
-                cmddownload.ExecuteNonQuery()
-            Next
-            condownload.Close()
-        End If
+                    create_talbe = "CREATE TABLE `Donkesan" & count & "` ( `stt` int,`tenbenh` varchar(100),`dtuong` int,`thuoc1` varchar(15),`sluong1` varchar(10),`slan1` varchar(5),`svien1` varchar(5),`cdung1` varchar(15),`sdung1` varchar(10),`thuoc2` varchar(15),`sluong2` varchar(10),`slan2` varchar(5),`svien2` varchar(5),`cdung2` varchar(15),`sdung2` varchar(10),`thuoc3` varchar(15),`sluong3` varchar(10),`slan3` varchar(5),`svien3` varchar(5),`cdung3` varchar(15),`sdung3` varchar(10),`thuoc4` varchar(15),`sluong4` varchar(10),`slan4` varchar(5),`svien4` varchar(5),`cdung4` varchar(15),`sdung4` varchar(10),`thuoc5` varchar(15),`sluong5` varchar(10),`slan5` varchar(5),`svien5` varchar(5),`cdung5` varchar(15),`sdung5` varchar(10),`thuoc6` varchar(15),`sluong6` varchar(10),`slan6` varchar(5),`svien6` varchar(5),`cdung6` varchar(15),`sdung6` varchar(10),`thuoc7` varchar(15),`sluong7` varchar(10),`slan7` varchar(5),`svien7` varchar(5),`cdung7` varchar(15),`sdung7` varchar(10),PRIMARY KEY (`stt`));"
+                    cmddownload.CommandText = create_talbe
+                    cmddownload.ExecuteNonQuery()
+                Next
+                condownload.Close()
+            End If
 
-        ' There are three shared tables plus four tables per counter, so two counters give a
-        ' Maximum of 11.
-        ProgressBar2.Maximum = 3 + DownloadOption.listx.Count * 4
+            ' There are three shared tables plus four tables per counter, so two counters give a
+            ' Maximum of 11.
+            ProgressBar2.Maximum = 3 + DownloadOption.listx.Count * 4
 
-        ' The shared tables go first, and Dsquaythuoc is copied before WriteLog.
+            ' The shared tables go first, and Dsquaythuoc is copied before WriteLog.
             table_name_on = "Dsquaythuoc"
             table_name_of = "Dsquaythuoc"
             DownDT(sender, e)

@@ -1011,30 +1011,30 @@ Public Class Fenvaza
             End If
             Dim countRP As Integer
             Try
-            If db.add_col_warn(str) = False Then
-                ' Zero rows with a non-numeric doc lets the doc-based comparison be used on this
-                ' database.
-                mycmd.CommandText = "SELECT count(`mathuoc`) FROM " & dsthuoc_kho & " WHERE isnumeric(`doc`) = false"
-                countRP = mycmd.ExecuteScalar
-                If countRP = 0 Then
-                    addcol = True
+                If db.add_col_warn(str) = False Then
+                    ' Zero rows with a non-numeric doc lets the doc-based comparison be used on this
+                    ' database.
+                    mycmd.CommandText = "SELECT count(`mathuoc`) FROM " & dsthuoc_kho & " WHERE isnumeric(`doc`) = false"
+                    countRP = mycmd.ExecuteScalar
+                    If countRP = 0 Then
+                        addcol = True
+
+                    Else
+                        addcol = False
+                    End If
 
                 Else
-                    addcol = False
+                    addcol = True
                 End If
 
-            Else
-                addcol = True
-            End If
 
+                ' The OLE DB path wraps dates in # instead of MySQL's quoted strings. The conditions
+                ' are the same as on the MySQL path.
+                mycmd.CommandText = "SELECT COUNT(mathuoc) FROM " & dsthuoc_kho & " INNER JOIN " & dsnhomthuoc & " ON " & dsthuoc_kho & ".nhom = " & dsnhomthuoc & ".manhom WHERE handung <= #" & Format(Now.Date, "yyyy-MM-dd") & "# AND del Is Null And " & dsthuoc_kho & ".soluong > 0"
+                NumOutX = mycmd.ExecuteScalar
 
-            ' The OLE DB path wraps dates in # instead of MySQL's quoted strings. The conditions
-            ' are the same as on the MySQL path.
-            mycmd.CommandText = "SELECT COUNT(mathuoc) FROM " & dsthuoc_kho & " INNER JOIN " & dsnhomthuoc & " ON " & dsthuoc_kho & ".nhom = " & dsnhomthuoc & ".manhom WHERE handung <= #" & Format(Now.Date, "yyyy-MM-dd") & "# AND del Is Null And " & dsthuoc_kho & ".soluong > 0"
-            NumOutX = mycmd.ExecuteScalar
-
-            mycmd.CommandText = "SELECT COUNT(mathuoc) FROM " & dsthuoc_kho & " INNER JOIN " & dsnhomthuoc & " ON " & dsthuoc_kho & ".nhom = " & dsnhomthuoc & ".manhom WHERE handung between #" & Format(Now.Date, "yyyy-MM-dd") & "# and #" & Format(Now.Date.AddMonths(1), "yyyy-MM-dd") & "# AND del Is Null And " & dsthuoc_kho & ".soluong > 0"
-            sr = mycmd.ExecuteScalar
+                mycmd.CommandText = "SELECT COUNT(mathuoc) FROM " & dsthuoc_kho & " INNER JOIN " & dsnhomthuoc & " ON " & dsthuoc_kho & ".nhom = " & dsnhomthuoc & ".manhom WHERE handung between #" & Format(Now.Date, "yyyy-MM-dd") & "# and #" & Format(Now.Date.AddMonths(1), "yyyy-MM-dd") & "# AND del Is Null And " & dsthuoc_kho & ".soluong > 0"
+                sr = mycmd.ExecuteScalar
 
             Catch
                 _onlyOneConnect = 0

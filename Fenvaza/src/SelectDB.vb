@@ -57,29 +57,29 @@ Public Class SelectDB
             End While
             Connecting._onlyOneConnect = 1
             Try
-            'tb thuốc bán
-            strsql = "CREATE TABLE `Dsthuoc_ban" & m & "` (`stt` AUTOINCREMENT,`ngayban` timestamp,`mathuoc` varchar(15),`slban` int,`hoadonID` varchar(25),`ghichu` varchar(50),`thanhtien_thuc` double,`nguoiban` varchar(50),`tienvon` double,`done` int,`nguoimua`  varchar(30),PRIMARY KEY (`stt`)) ;"
-            Connecting.cmd.CommandText = strsql
-            Connecting.cmd.ExecuteNonQuery()
-            'tb thuốc
-            strsql = "CREATE TABLE `Dsthuoc_kho" & m & "` (`mathuoc` varchar(15),`ten_hluong` varchar(100),`thanhphan` varchar(50),`nhom` int,`donvi` varchar(10),`soluong` int,`handung` datetime,`ngaynhap` timestamp,`solo` varchar(20),`dongia` double,`doc` int,`thongtin` varchar(100),`giagoc` double,`daban` datetime,`tempx` int,`del` int,`quycach` VARCHAR(50),`sodangky` VARCHAR(50),`nhasanxuat` VARCHAR(150),`nhacungcap` VARCHAR(150),PRIMARY KEY (`mathuoc`));"
-            Connecting.cmd.CommandText = strsql
-            Connecting.cmd.ExecuteNonQuery()
-            'tb Đơn kê sẳn
-            strsql = "CREATE TABLE `Donkesan" & m & "` ( `stt` int,`tenbenh` varchar(100),`dtuong` int,`thuoc1` varchar(15),`sluong1` varchar(10),`slan1` varchar(5),`svien1` varchar(5),`cdung1` varchar(15),`sdung1` varchar(10),`thuoc2` varchar(15),`sluong2` varchar(10),`slan2` varchar(5),`svien2` varchar(5),`cdung2` varchar(15),`sdung2` varchar(10),`thuoc3` varchar(15),`sluong3` varchar(10),`slan3` varchar(5),`svien3` varchar(5),`cdung3` varchar(15),`sdung3` varchar(10),`thuoc4` varchar(15),`sluong4` varchar(10),`slan4` varchar(5),`svien4` varchar(5),`cdung4` varchar(15),`sdung4` varchar(10),`thuoc5` varchar(15),`sluong5` varchar(10),`slan5` varchar(5),`svien5` varchar(5),`cdung5` varchar(15),`sdung5` varchar(10),`thuoc6` varchar(15),`sluong6` varchar(10),`slan6` varchar(5),`svien6` varchar(5),`cdung6` varchar(15),`sdung6` varchar(10),`thuoc7` varchar(15),`sluong7` varchar(10),`slan7` varchar(5),`svien7` varchar(5),`cdung7` varchar(15),`sdung7` varchar(10),PRIMARY KEY (`stt`));"
-            Connecting.cmd.CommandText = strsql
-            Connecting.cmd.ExecuteNonQuery()
-            'tb Nhóm thuốc
-            strsql = "CREATE TABLE `Dsnhomthuoc" & m & "` (`manhom` int,`tennhom` varchar(30),PRIMARY KEY (`manhom`));"
-            Connecting.cmd.CommandText = strsql
-            Connecting.cmd.ExecuteNonQuery()
-            strsql = "INSERT INTO `dsnhomthuoc" & m & "` VALUES (0,'zzChưa phân nhóm');"
-            Connecting.cmd.CommandText = strsql
-            Connecting.cmd.ExecuteNonQuery()
-            'tb Quầy thuốc
-            strsql = "Insert into Dsquaythuoc values(" & m + 1 & "," & m & ",'Quầy thuốc số " & m + 1 & "','menuQuaythuoc" & m + 1 & "',0,'','','') "
-            Connecting.cmd.CommandText = strsql
-            Connecting.cmd.ExecuteNonQuery()
+                'tb thuốc bán
+                strsql = "CREATE TABLE `Dsthuoc_ban" & m & "` (`stt` AUTOINCREMENT,`ngayban` timestamp,`mathuoc` varchar(15),`slban` int,`hoadonID` varchar(25),`ghichu` varchar(50),`thanhtien_thuc` double,`nguoiban` varchar(50),`tienvon` double,`done` int,`nguoimua`  varchar(30),PRIMARY KEY (`stt`)) ;"
+                Connecting.cmd.CommandText = strsql
+                Connecting.cmd.ExecuteNonQuery()
+                'tb thuốc
+                strsql = "CREATE TABLE `Dsthuoc_kho" & m & "` (`mathuoc` varchar(15),`ten_hluong` varchar(100),`thanhphan` varchar(50),`nhom` int,`donvi` varchar(10),`soluong` int,`handung` datetime,`ngaynhap` timestamp,`solo` varchar(20),`dongia` double,`doc` int,`thongtin` varchar(100),`giagoc` double,`daban` datetime,`tempx` int,`del` int,`quycach` VARCHAR(50),`sodangky` VARCHAR(50),`nhasanxuat` VARCHAR(150),`nhacungcap` VARCHAR(150),PRIMARY KEY (`mathuoc`));"
+                Connecting.cmd.CommandText = strsql
+                Connecting.cmd.ExecuteNonQuery()
+                'tb Đơn kê sẳn
+                strsql = "CREATE TABLE `Donkesan" & m & "` ( `stt` int,`tenbenh` varchar(100),`dtuong` int,`thuoc1` varchar(15),`sluong1` varchar(10),`slan1` varchar(5),`svien1` varchar(5),`cdung1` varchar(15),`sdung1` varchar(10),`thuoc2` varchar(15),`sluong2` varchar(10),`slan2` varchar(5),`svien2` varchar(5),`cdung2` varchar(15),`sdung2` varchar(10),`thuoc3` varchar(15),`sluong3` varchar(10),`slan3` varchar(5),`svien3` varchar(5),`cdung3` varchar(15),`sdung3` varchar(10),`thuoc4` varchar(15),`sluong4` varchar(10),`slan4` varchar(5),`svien4` varchar(5),`cdung4` varchar(15),`sdung4` varchar(10),`thuoc5` varchar(15),`sluong5` varchar(10),`slan5` varchar(5),`svien5` varchar(5),`cdung5` varchar(15),`sdung5` varchar(10),`thuoc6` varchar(15),`sluong6` varchar(10),`slan6` varchar(5),`svien6` varchar(5),`cdung6` varchar(15),`sdung6` varchar(10),`thuoc7` varchar(15),`sluong7` varchar(10),`slan7` varchar(5),`svien7` varchar(5),`cdung7` varchar(15),`sdung7` varchar(10),PRIMARY KEY (`stt`));"
+                Connecting.cmd.CommandText = strsql
+                Connecting.cmd.ExecuteNonQuery()
+                'tb Nhóm thuốc
+                strsql = "CREATE TABLE `Dsnhomthuoc" & m & "` (`manhom` int,`tennhom` varchar(30),PRIMARY KEY (`manhom`));"
+                Connecting.cmd.CommandText = strsql
+                Connecting.cmd.ExecuteNonQuery()
+                strsql = "INSERT INTO `dsnhomthuoc" & m & "` VALUES (0,'zzChưa phân nhóm');"
+                Connecting.cmd.CommandText = strsql
+                Connecting.cmd.ExecuteNonQuery()
+                'tb Quầy thuốc
+                strsql = "Insert into Dsquaythuoc values(" & m + 1 & "," & m & ",'Quầy thuốc số " & m + 1 & "','menuQuaythuoc" & m + 1 & "',0,'','','') "
+                Connecting.cmd.CommandText = strsql
+                Connecting.cmd.ExecuteNonQuery()
             Finally
                 Connecting._onlyOneConnect = 0
             End Try

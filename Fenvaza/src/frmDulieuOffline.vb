@@ -196,16 +196,16 @@ Public Class frmDulieuOffline
         Loop
         reader.Close()
         Try
-        For j As Integer = 0 To i - 1 Step 1
-            If result(0, j) <> "" Then
-                result(1, j) = Encrypt.md5(result(1, j))
-                comm.CommandText = "Update `User` set User.password = ? Where User.user= ? "
-                comm.Parameters.Clear()
-                comm.Parameters.AddWithValue("?", result(1, j))
-                comm.Parameters.AddWithValue("?", result(0, j))
-                comm.ExecuteNonQuery()
-            End If
-        Next
+            For j As Integer = 0 To i - 1 Step 1
+                If result(0, j) <> "" Then
+                    result(1, j) = Encrypt.md5(result(1, j))
+                    comm.CommandText = "Update `User` set User.password = ? Where User.user= ? "
+                    comm.Parameters.Clear()
+                    comm.Parameters.AddWithValue("?", result(1, j))
+                    comm.Parameters.AddWithValue("?", result(0, j))
+                    comm.ExecuteNonQuery()
+                End If
+            Next
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Lỗi nhập từ phiên bản cũ", MessageBoxButtons.OK, MessageBoxIcon.Error)
             conn.Close()

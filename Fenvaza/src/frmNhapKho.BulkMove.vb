@@ -121,21 +121,21 @@ Partial Public Class frmNhapKho
         ' One log row covers the whole batch and is written even after a cancel or an error. The
         ' old value is the label text, including any count suffix.
         Try
-        Wlog.sqllog1 = "INSERT INTO WriteLog(date_change, code, name, lot, field_name, old_value, new_value, method, user_do, db) VALUES('" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "','...','Hàng loạt...','','Nhóm thuốc',?,?,1,?," & CInt(nhom_thuoc) & ")"
-        Connecting.cmd.CommandText = Wlog.sqllog1
-        Connecting.cmd.Parameters.Clear()
-        Connecting.cmd.Parameters.AddWithValue("@old_value", lbThuocVT.Text)
-        Connecting.cmd.Parameters.AddWithValue("@new_value", cmbNhom2.Text)
-        Connecting.cmd.Parameters.AddWithValue("@user_do", If(Wlog.user_log, ""))
-        Connecting.cmd.ExecuteNonQuery()
-        Connecting.cmd.Parameters.Clear()
+            Wlog.sqllog1 = "INSERT INTO WriteLog(date_change, code, name, lot, field_name, old_value, new_value, method, user_do, db) VALUES('" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "','...','Hàng loạt...','','Nhóm thuốc',?,?,1,?," & CInt(nhom_thuoc) & ")"
+            Connecting.cmd.CommandText = Wlog.sqllog1
+            Connecting.cmd.Parameters.Clear()
+            Connecting.cmd.Parameters.AddWithValue("@old_value", lbThuocVT.Text)
+            Connecting.cmd.Parameters.AddWithValue("@new_value", cmbNhom2.Text)
+            Connecting.cmd.Parameters.AddWithValue("@user_do", If(Wlog.user_log, ""))
+            Connecting.cmd.ExecuteNonQuery()
+            Connecting.cmd.Parameters.Clear()
 
-        ' Refills only when some code had vanished, so the local table drops rows that other users
-        ' deleted.
-        If Not First_open Then
-            Connecting.dtSet.Tables("Dsthuoc_kho").Clear()
-            Connecting.adapter2.Fill(Connecting.dtSet, "Dsthuoc_kho")
-        End If
+            ' Refills only when some code had vanished, so the local table drops rows that other users
+            ' deleted.
+            If Not First_open Then
+                Connecting.dtSet.Tables("Dsthuoc_kho").Clear()
+                Connecting.adapter2.Fill(Connecting.dtSet, "Dsthuoc_kho")
+            End If
         Catch ex As Exception
             If ErrManagement.Err = "" Then ErrManagement.Err = ex.Message
         End Try
