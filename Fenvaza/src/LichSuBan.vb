@@ -550,7 +550,6 @@ Public Class LichSuBan
         ' refresh thread is still running starts no second one.
         If tstop = True Then Exit Sub
         If tstop = False Then tstop = True
-        CheckForIllegalCrossThreadCalls = False
         AppRefresh = New Thread(AddressOf GetRefresh)
         AppRefresh.IsBackground = True
         AppRefresh.Start()

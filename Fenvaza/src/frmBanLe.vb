@@ -1484,8 +1484,6 @@ Public Class frmBanLe
 
 
                 tableBanLe.Rows(i)("tienvon") = CLng(row("giagoc")) * CInt(tableBanLe.Rows(i)("slban"))
-                ' An empty tempx is reset to soluong before this line's quantity is taken off.
-                If row("tempx").ToString = "" Then row("tempx") = row("soluong")
                 row("tempx") = CInt(row("tempx")) - CInt(tableBanLe.Rows(i)("slban"))
                 i = i + 1
             End If

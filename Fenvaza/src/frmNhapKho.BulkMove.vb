@@ -331,8 +331,6 @@ Partial Public Class frmNhapKho
             Button1.Enabled = False
             TbControl.TabPages.Remove(tabChuyen)
 
-            luu_dtview_filter = dtViewKho.RowFilter
-
             palThemthuoc.Visible = False
 
             ' The selected node's key, or an empty key when none is selected, is saved before the tree is cleared.

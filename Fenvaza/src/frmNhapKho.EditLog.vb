@@ -40,8 +40,8 @@ Partial Public Class frmNhapKho
         dtViewKho.RowFilter = "nhom=-1"
         cmbNewNhom.Text = ""
       Else
-        If Not dtViewKho Is Nothing Then dtViewKho.RowFilter = "nhom=" & e.Node.Name & " and del is null"
         If Not dtViewKho Is Nothing Then
+          dtViewKho.RowFilter = "nhom=" & e.Node.Name & " and del is null"
           lbThuocVT.Text = e.Node.Text & " (" & dtViewKho.Count.ToString & ")"
         Else
           lbThuocVT.Text = e.Node.Text

@@ -101,8 +101,6 @@ Partial Public Class frmNhapKho
                 newNhom.Text = e.Node.Name
                 If Not dtViewKho Is Nothing Then
                     Me.dtViewKho.RowFilter = "nhom=" + e.Node.Name + " and del is null"
-                End If
-                If Not dtViewKho Is Nothing Then
                     Me.lbThuocVT.Text = e.Node.Text + " (" + dtViewKho.Count.ToString + ")"
                 Else
                     Me.lbThuocVT.Text = e.Node.Text
