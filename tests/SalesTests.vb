@@ -376,9 +376,15 @@ Public Class SalesTests
         Assert.Equal("T1", Q("SELECT GROUP_CONCAT(mathuoc) FROM dsthuoc_ban"))
         Assert.Equal("7", Q("SELECT soluong FROM dsthuoc_kho WHERE mathuoc='T2'"))
         Assert.Equal("UPD,UPD,DEL", Q("SELECT GROUP_CONCAT(k.act ORDER BY k.id) FROM dsthuoc_ban_key k WHERE k.act<>'ADD' AND k.id > (SELECT MAX(id) FROM dsthuoc_ban_key WHERE act='ADD')"))
-        ' The last line deleted by someone else: the edit is refused and the list reloads empty.
+        ' The last line deleted by someone else as the edit is sent (before the poll takes it off the
+        ' list): the edit is refused and the list reloads empty.
+        row("T1").Selected = True
+        f.DGV.CurrentCell = row("T1").Cells("ten_hluong")
+        FenvazaApp.Pump(200)
+        f.txtThanhtien.Text = "4000"
         FenvazaApp.Sql("DELETE FROM dsthuoc_ban")
-        edit("T1", "4000")
+        f.cmdSua.PerformClick()
+        FenvazaApp.Pump(800)
         Assert.Equal(0, f.DGV.RowCount)
         f.Close()
     End Sub
