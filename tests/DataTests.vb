@@ -56,6 +56,13 @@ Public Class DataTests
         Return w
     End Function
 
+    ''' <summary>A click on a column's header of the window's grid, which Windows Forms raises to CellContentClick as row -1.</summary>
+    Private Shared Sub HeaderClick(ByVal w As Windows.Forms.Form, ByVal column As String)
+        Const F = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim g = CType(w.GetType.GetProperty("DGView", F).GetValue(w), Windows.Forms.DataGridView)
+        w.GetType.GetMethod("DGView_CellContentClick", F).Invoke(w, {g, New Windows.Forms.DataGridViewCellEventArgs(g.Columns(column).Index, -1)})
+    End Sub
+
     <Fact>
     Public Sub ImportNewDrugsFromExcelIntoStock()
         Dim w = Import(Xlsx({"Tên", "TP", "Lô", "ĐV", "SL", "HD", "Gốc", "Bán"},
@@ -82,6 +89,7 @@ Public Class DataTests
                      w.DtsImport.Tables("tblImport").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("status"))).ToArray)
         Assert.Equal("1/7", w.lbTT.Text)
         Assert.False(w.btnToData.Enabled)
+        HeaderClick(w, "status")
         w.Close()
     End Sub
 
@@ -105,6 +113,8 @@ Public Class DataTests
         Assert.Equal({"Good", "Good", "Bad", "Bad"}, rows.Select(Function(r) CStr(r("status"))).ToArray)
         Assert.Equal("Đổi", rows(1)("thaydoi"))
         Assert.Equal("<Không có vật tư này trong kho>", rows(2)("ten_hluong_them"))
+        HeaderClick(w, "status")
+        HeaderClick(w, "thaydoi")
         w.Close()
     End Sub
 
@@ -237,8 +247,23 @@ Public Class DataTests
         End Try
         Assert.Equal("ghichu.txt" & vbCrLf & "huongdan.txt", File.ReadAllText(Path.Combine(Dir, "list.txt")))
         w.Close()
+
+        ' With every listed file here and none marked "$", nothing is to be downloaded: the window says so and ends.
+        Dim list = Path.Combine(www, "downlist.txt"), text = File.ReadAllText(list)
+        File.WriteAllText(list, text.Replace("$", ""))
+        File.WriteAllText(Path.Combine(Dir, "huongdan.txt"), "old")
+        Try
+            FenvazaApp.Messages.Clear()
+            Dim none As New Updating("1.0.1.0")
+            none.Show()
+            Assert.True(FenvazaApp.Until(Function() none.IsDisposed))
+        Finally
+            File.WriteAllText(list, text)
+        End Try
+        Assert.Contains(FenvazaApp.Messages, Function(m) m.StartsWith("Cập nhật tự động thất bại"))
+        Assert.True(u.LinkLabel1.Visible)
         u.Close()
-        For Each f In {Path.Combine(Dir, "list.txt"), Path.Combine(Dir, "ghichu.txt"), "ghichu.txt__", "huongdan.txt__"}
+        For Each f In {Path.Combine(Dir, "list.txt"), Path.Combine(Dir, "ghichu.txt"), Path.Combine(Dir, "huongdan.txt"), "ghichu.txt__", "huongdan.txt__"}
             File.Delete(f)
         Next
     End Sub

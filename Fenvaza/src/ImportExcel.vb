@@ -71,8 +71,8 @@ Public Class ImportExcel
             DGView.Columns("status").Visible = False
             DGView.DataSource = DtsImport.Tables("tblImport1")
             xlsErr = False
-            ' runApp and Observe set control properties from worker threads. This switch stops
-            ' Windows Forms from throwing on those calls.
+            ' runApp and Observe read the controls from their threads and change them on the form's
+            ' (Invoke): under Mono, changes from their threads break the drawing.
             Control.CheckForIllegalCrossThreadCalls = False
             Dim t2 As New Threading.Thread(AddressOf runApp)
             Dim t1 As New Threading.Thread(AddressOf Observe)
@@ -127,7 +127,7 @@ Public Class ImportExcel
             ' Row 1 is the header. With 50 used rows and 8 columns, hang = 49 and Maximum = 392,
             ' matching the final pbar because pbar rises once per cell read.
             Dim hang As Integer = rg.Rows.Count - 1
-            ProgressBar1.Maximum = hang * levelx
+            Invoke(Sub() ProgressBar1.Maximum = hang * levelx)
 
             lstMathuoc.Clear()
             lstMathuoc2.Clear()
@@ -219,22 +219,24 @@ Public Class ImportExcel
         Catch ex As Exception
             Console.WriteLine(ex.Message & vbCrLf + ex.ToString)
             xlsErr = True
-            MessageBox.Show(ex.Message, "Lỗi nạp file Excel", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Invoke(Sub() MessageBox.Show(ex.Message, "Lỗi nạp file Excel", MessageBoxButtons.OK, MessageBoxIcon.Error))
             ' On failure the grid setup is skipped, but Excel is still closed and released and the
             ' form unfrozen.
             GoTo L0
         End Try
-        If DGView.Columns("mathuoc") IsNot Nothing Then DGView.Columns("mathuoc").Visible = True
-        If DGView.Columns("nhom_") IsNot Nothing Then DGView.Columns("nhom_").Visible = True
-        DGView.AutoGenerateColumns = False
-        DGView.DataSource = DtsImport.Tables("tblImport")
-        btnCheck.Enabled = True
-        CheckAll.Checked = False
-        DGView.Enabled = True
-        DGView.ReadOnly = False
-        lbTT.Visible = True
-        lbTT.Text = "0/" & DGView.RowCount
-        btnKhoa.Visible = False
+        Invoke(Sub()
+                   If DGView.Columns("mathuoc") IsNot Nothing Then DGView.Columns("mathuoc").Visible = True
+                   If DGView.Columns("nhom_") IsNot Nothing Then DGView.Columns("nhom_").Visible = True
+                   DGView.AutoGenerateColumns = False
+                   DGView.DataSource = DtsImport.Tables("tblImport")
+                   btnCheck.Enabled = True
+                   CheckAll.Checked = False
+                   DGView.Enabled = True
+                   DGView.ReadOnly = False
+                   lbTT.Visible = True
+                   lbTT.Text = "0/" & DGView.RowCount
+                   btnKhoa.Visible = False
+               End Sub)
 L0:
         If wb IsNot Nothing Then wb.Close()
         xlsApp.Quit()
@@ -242,7 +244,7 @@ L0:
         releaseObject(wb)
         If wsSheet IsNot Nothing Then releaseObject(wsSheet)
         If rg IsNot Nothing Then releaseObject(rg)
-        Freeze(False)
+        Invoke(Sub() Freeze(False))
         ' Cleared last so FormClosing keeps blocking until Excel has quit.
         noclose = False
     End Sub
@@ -480,10 +482,10 @@ L0:
     '----------Grid Handle---------
 
     Private Sub DGView_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGView.CellContentClick
-        ' Only the status button reacts. For other rows, the errMessage entries stored under the
-        ' row's "c" value are listed.
+        ' Only the status button of a row reacts (a header click comes with row -1). For other rows,
+        ' the errMessage entries stored under the row's "c" value are listed.
         Dim colName As String = DGView.Columns(e.ColumnIndex).Name
-        If colName <> "status" Then Exit Sub
+        If colName <> "status" Or e.RowIndex < 0 Then Exit Sub
         If DGView.Rows(e.RowIndex).Cells("status").Value = "Nhóm" Then
             'nothing
         ElseIf DGView.Rows(e.RowIndex).Cells("status").Value = "Bad" And DGView.Rows(e.RowIndex).Cells("mathuoc").Value = "------>" Then

@@ -97,9 +97,8 @@ Public Class ImportExcel2
             DtsImport.Tables("tblImport2").Clear()
 
             xlsErr = False
-            ' runApp and Observe set control properties directly from worker threads. This turns
-            ' off the WinForms cross-thread check, which would otherwise throw
-            ' InvalidOperationException.
+            ' runApp and Observe read the controls from their threads and change them on the form's
+            ' (Invoke): under Mono, changes from their threads break the drawing.
             Control.CheckForIllegalCrossThreadCalls = False
 
             Dim ts As New System.Threading.ThreadStart(AddressOf runApp)
@@ -150,7 +149,7 @@ Public Class ImportExcel2
             Dim irows As Integer = oRange.Rows.Count - 1
             ' Five cells are read per data row, so 10 rows give a maximum of 50, matching the pbar
             ' increments.
-            ProgressBar1.Maximum = irows * 5
+            Invoke(Sub() ProgressBar1.Maximum = irows * 5)
 
             Dim cC, cR As Integer
             For cR = 2 To oRange.Rows.Count
@@ -174,21 +173,23 @@ Public Class ImportExcel2
         Catch ex As Exception
             Console.WriteLine(ex.Message + vbCrLf + ex.ToString)
             xlsErr = True
-            MessageBox.Show(ex.Message, "Lỗi nạp file Excel", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Invoke(Sub() MessageBox.Show(ex.Message, "Lỗi nạp file Excel", MessageBoxButtons.OK, MessageBoxIcon.Error))
             ' On failure the grid is not bound and empty stays True, but the Excel cleanup below
             ' still runs.
             GoTo Done
         End Try
 
-        DGView.AutoGenerateColumns = False
-        DGView.DataSource = DtsImport.Tables("tblImport2")
-        btnCheck.Enabled = True
-        CheckAll.Checked = False
-        DGView.Enabled = True
-        DGView.ReadOnly = False
-        lbTT.Visible = True
-        lbTT.Text = "0/" & DGView.RowCount
-        btnKhoa.Visible = False
+        Invoke(Sub()
+                   DGView.AutoGenerateColumns = False
+                   DGView.DataSource = DtsImport.Tables("tblImport2")
+                   btnCheck.Enabled = True
+                   CheckAll.Checked = False
+                   DGView.Enabled = True
+                   DGView.ReadOnly = False
+                   lbTT.Visible = True
+                   lbTT.Text = "0/" & DGView.RowCount
+                   btnKhoa.Visible = False
+               End Sub)
         empty = False
 Done:
         ' Excel is quit and every COM reference released on both paths so that no Excel process
@@ -199,7 +200,7 @@ Done:
         releaseObject(oBooks)
         If Not oSheets Is Nothing Then releaseObject(oSheets)
         If Not oRange Is Nothing Then releaseObject(oRange)
-        Freeze(False)
+        Invoke(Sub() Freeze(False))
         noclose = False
     End Sub
 
@@ -332,6 +333,8 @@ Done:
     ''' </summary>
     Private Sub DGView_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGView.CellContentClick
         Dim col As String = DGView.Columns(e.ColumnIndex).Name
+        ' A header click comes with row -1 and has no row to show.
+        If e.RowIndex < 0 Then Exit Sub
         If col = "status" Then
             Dim s As String = ""
             For i As Integer = 0 To 5

@@ -217,10 +217,10 @@ Public Class Loading
             Case "resetpass"
 
                 Try
-                    ' The password is set to the default abc123, as ForgetPass tells the user.
+                    ' The password is set to the new one that ForgetPass made and tells the user.
                     Connecting.cmd.CommandText = "Update `User` Set User.password=? Where User.user=?"
                     Connecting.cmd.Parameters.Clear()
-                    Connecting.cmd.Parameters.AddWithValue("@password", Encrypt.md5("abc123"))
+                    Connecting.cmd.Parameters.AddWithValue("@password", Encrypt.md5(ForgetPass.newPass))
                     Connecting.cmd.Parameters.AddWithValue("@user", If(agr, ""))
                     Connecting.cmd.ExecuteNonQuery()
                 Catch ex As Exception
@@ -316,19 +316,29 @@ Public Class Loading
                 End Try
 
                 If res = 1 Then
-                    Connecting.cmd.CommandText = "UPDATE " & Multi.dsthuoc_kho & " SET doc ='" & CStr(frmNhapKho.warn_num) & "'"
-                    Connecting.cmd.ExecuteNonQuery()
+                    Try
+                        Connecting.cmd.CommandText = "UPDATE " & Multi.dsthuoc_kho & " SET doc ='" & CStr(frmNhapKho.warn_num) & "'"
+                        Connecting.cmd.ExecuteNonQuery()
 
-                    Connecting.cmd.CommandText = "ALTER TABLE " & Multi.dsthuoc_kho & " CHANGE COLUMN `doc` `doc` INT NULL DEFAULT NULL COMMENT ''"
-                    Connecting.cmd.ExecuteNonQuery()
+                        Connecting.cmd.CommandText = "ALTER TABLE " & Multi.dsthuoc_kho & " CHANGE COLUMN `doc` `doc` INT NULL DEFAULT NULL COMMENT ''"
+                        Connecting.cmd.ExecuteNonQuery()
+                    Catch ex As Exception
+                        runErr = True
+                        ErrManagement.Err = ex.Message
+                    End Try
                 End If
 
             Case "add_warn_thuoc_oledb"
                 'Ms sql
-                Connecting.cmd.CommandText = "UPDATE " & Multi.dsthuoc_kho & " SET doc ='" & CStr(frmNhapKho.warn_num) & "' WHERE  isnumeric(doc) = false"
-                Connecting.cmd.ExecuteNonQuery()
-                Connecting.cmd.CommandText = "ALTER TABLE " & Multi.dsthuoc_kho & " ALTER COLUMN doc INT"
-                Connecting.cmd.ExecuteNonQuery()
+                Try
+                    Connecting.cmd.CommandText = "UPDATE " & Multi.dsthuoc_kho & " SET doc ='" & CStr(frmNhapKho.warn_num) & "' WHERE  isnumeric(doc) = false"
+                    Connecting.cmd.ExecuteNonQuery()
+                    Connecting.cmd.CommandText = "ALTER TABLE " & Multi.dsthuoc_kho & " ALTER COLUMN doc INT"
+                    Connecting.cmd.ExecuteNonQuery()
+                Catch ex As Exception
+                    runErr = True
+                    ErrManagement.Err = ex.Message
+                End Try
 
             Case "load_fix_ghichu"
                 LichSuBan.commissionFixGhichu()

@@ -30,8 +30,8 @@ Public Class Saving
         ' The loop stops once i reaches Length - 1, so this Maximum is exactly where the bar ends.
         tientrinhBar.Maximum = medicine.Length - 1
 
-        ' Both worker threads set the label and progress bar directly, without marshalling to the
-        ' UI thread.
+        ' Both worker threads read the label and progress bar from their threads and change them on
+        ' the form's (Invoke).
         Control.CheckForIllegalCrossThreadCalls = False
         Dim RunDB As New Threading.Thread(AddressOf RunApp)
         Dim Observer As New Threading.Thread(AddressOf Observe)

@@ -30,7 +30,8 @@ Public Class SavingImport
         ' The loop ends when i reaches Length - 1, so the bar is full exactly when the loop
         ' finishes.
         tientrinhBar.Maximum = medicine.Length - 1
-        ' Lets RunApp and Observe set the label and progress bar from their own threads.
+        ' Lets RunApp and Observe read the label and progress bar from their own threads; they change
+        ' them on the form's (Invoke), as under Mono changes from their threads break the drawing.
         Control.CheckForIllegalCrossThreadCalls = False
         Dim t As New Threading.Thread(New Threading.ThreadStart(AddressOf RunApp))
         Dim t1 As New Threading.Thread(New Threading.ThreadStart(AddressOf Observe))
@@ -52,11 +53,11 @@ Public Class SavingImport
             While stopped = False AndAlso i <> medicine.Length - 1
                 ' Names over 45 characters show their first 45 plus "...", 48 in all.
                 If medicine(i).ShowTen_hluong.Length > 45 Then
-                    lbThuoc.Text = medicine(i).ShowTen_hluong.Substring(0, 45) & "..."
+                    Invoke(Sub() lbThuoc.Text = medicine(i).ShowTen_hluong.Substring(0, 45) & "...")
                 Else
-                    lbThuoc.Text = medicine(i).ShowTen_hluong
+                    Invoke(Sub() lbThuoc.Text = medicine(i).ShowTen_hluong)
                 End If
-                ChinhLabel()
+                Invoke(New MethodInvoker(AddressOf ChinhLabel))
                 cmd.CommandText = medicine(i).sql_check
                 xx = cmd.ExecuteScalar
                 ' A non-empty result means the item already exists; it is skipped and stays in
@@ -73,8 +74,8 @@ Public Class SavingImport
                     i += 1
                 End If
             End While
-            lbThuoc.Text = "Hoàn thành..."
-            ChinhLabel()
+            Invoke(Sub() lbThuoc.Text = "Hoàn thành...")
+            Invoke(New MethodInvoker(AddressOf ChinhLabel))
 
             'Refresh dataset
             cmd.CommandText = "Select mathuoc from " & Multi.dsthuoc_kho & ""

@@ -57,11 +57,11 @@ Public Class SavingImport2
                     ' Names over 35 characters are cut to 35, then "... + " and the quantity
                     ' follow.
                     If medicine(i).ShowTen_hluong.Length > 35 Then
-                        lbThuoc.Text = medicine(i).ShowTen_hluong.Substring(0, 35) & "... + " & medicine(i).ShowSoluong
+                        Invoke(Sub() lbThuoc.Text = medicine(i).ShowTen_hluong.Substring(0, 35) & "... + " & medicine(i).ShowSoluong)
                     Else
-                        lbThuoc.Text = medicine(i).ShowTen_hluong & " + " & medicine(i).ShowSoluong
+                        Invoke(Sub() lbThuoc.Text = medicine(i).ShowTen_hluong & " + " & medicine(i).ShowSoluong)
                     End If
-                    ChinhLabel()
+                    Invoke(New MethodInvoker(AddressOf ChinhLabel))
                     If typeDB = "mysql" Then
                         cmd.CommandText = medicine(i).sql_tonkho_mysql()
                     ElseIf typeDB = "oledb" Then
@@ -85,8 +85,8 @@ Public Class SavingImport2
                 i += 1
             End While
 
-            lbThuoc.Text = "Hoàn thành..."
-            ChinhLabel()
+            Invoke(Sub() lbThuoc.Text = "Hoàn thành...")
+            Invoke(New MethodInvoker(AddressOf ChinhLabel))
         Catch ex As Exception
             runErr = True
             ErrManagement.Err = ex.Message

@@ -91,6 +91,18 @@ Public Class Updating
             Next
         End If
 
+        If l(0) Is Nothing Then
+            ' Every listed file is here already and none is marked to be replaced: there is nothing to download.
+            Dim f_noFile_l As New frmDialog("Cập nhật tự động thất bại, hãy vào trang product-site.example để tải về (3)")
+            If gotosite Then
+                Process.Start(link_down)
+            Else
+                Fenvaza.FUpdate.LinkLabel1.Visible = True
+                Fenvaza.FUpdate.LinkLabel2.Visible = False
+            End If
+            Me.Close()
+            Return
+        End If
         GhiList()
         Dim dws(l.Length) As WebClient
 

@@ -35,8 +35,8 @@ Partial Public Class frmNhapKho
         Dim msg = New frmDialog("Bạn có muốn chuyển nhóm các thuốc/vật tư đã chọn ?", True)
         If Not frmDialog.ynValue Then Exit Sub
 
-        ' The worker thread sets the progress bar and buttons directly, and this turns off the
-        ' cross-thread check so those calls do not throw.
+        ' The worker thread reads the controls from its thread and changes them, the list's table and
+        ' the dialogs on the form's (Invoke): under Mono, changes from its thread break the drawing.
         Control.CheckForIllegalCrossThreadCalls = False
         Dim myThread As Thread = New Thread(AddressOf runApp2)
         ' The list is filled before the thread starts, so the worker reads a fixed set of codes.
@@ -68,14 +68,14 @@ Partial Public Class frmNhapKho
 
     Private Sub runApp2()
         Do While True
-            btnMoveAll.Enabled = False
+            Invoke(Sub() btnMoveAll.Enabled = False)
             If Connecting._onlyOneConnect = 0 Then Exit Do
         Loop
-        btnMoveAll.Enabled = True
+        Invoke(Sub() btnMoveAll.Enabled = True)
         Connecting._onlyOneConnect = 1
         runChuyen = True
         ErrManagement.Err = ""
-        ProgressBar1.Maximum = listThuocXoa.Count - 1
+        Invoke(Sub() ProgressBar1.Maximum = listThuocXoa.Count - 1)
         Dim demQuet As Integer = 0
         ' dsnhomthuoc must be at least 11 characters long; the rest is the group number that goes
         ' into the log's db column, and an empty rest becomes 0.
@@ -102,18 +102,21 @@ Partial Public Class frmNhapKho
                 End If
 
                 Dim thuoc As DataRow
-                ' Rows.Find needs mathuoc as the table's primary key. If no row is found, the
-                ' assignment throws and the catch ends the loop.
-                thuoc = Connecting.dtSet.Tables("Dsthuoc_kho").Rows.Find(listThuocXoa(n))
-                thuoc("nhom") = cmbNhom2.SelectedValue
+                Invoke(Sub()
+                           ' Rows.Find needs mathuoc as the table's primary key. If no row is found, the
+                           ' assignment throws and the catch ends the loop.
+                           thuoc = Connecting.dtSet.Tables("Dsthuoc_kho").Rows.Find(listThuocXoa(n))
+                           thuoc("nhom") = cmbNhom2.SelectedValue
 
-                ' Each code is saved on its own, so after a cancel or an error the codes already
-                ' moved stay moved.
-                Connecting.adapter2.Update(Connecting.dtSet, "Dsthuoc_kho")
-                ProgressBar1.Value = n
+                           ' Each code is saved on its own, so after a cancel or an error the codes already
+                           ' moved stay moved.
+                           Connecting.adapter2.Update(Connecting.dtSet, "Dsthuoc_kho")
+                           ProgressBar1.Value = n
+                       End Sub)
                 demQuet += 1
             Catch ex As Exception
-                ErrManagement.Err = ex.Message
+                ' Mono's Invoke hands on what the form's thread threw inside a TargetInvocationException.
+                ErrManagement.Err = If(TypeOf ex Is Reflection.TargetInvocationException, ex.InnerException.Message, ex.Message)
                 Exit For
             End Try
         Next
@@ -133,27 +136,31 @@ Partial Public Class frmNhapKho
             ' Refills only when some code had vanished, so the local table drops rows that other users
             ' deleted.
             If Not First_open Then
-                Connecting.dtSet.Tables("Dsthuoc_kho").Clear()
-                Connecting.adapter2.Fill(Connecting.dtSet, "Dsthuoc_kho")
+                Invoke(Sub()
+                           Connecting.dtSet.Tables("Dsthuoc_kho").Clear()
+                           Connecting.adapter2.Fill(Connecting.dtSet, "Dsthuoc_kho")
+                       End Sub)
             End If
         Catch ex As Exception
-            If ErrManagement.Err = "" Then ErrManagement.Err = ex.Message
+            If ErrManagement.Err = "" Then ErrManagement.Err = If(TypeOf ex Is Reflection.TargetInvocationException, ex.InnerException.Message, ex.Message)
         End Try
 
         Connecting._onlyOneConnect = 0
 
-        OnRun2(False)
-        runChuyen = False
+        Invoke(Sub()
+                   OnRun2(False)
+                   runChuyen = False
 
-        If ErrManagement.Err <> "" Then
-            MessageBox.Show("ERROR: Lỗi chuyển dữ liệu, qúa trình chuyển chưa hoàn thành!" & vbNewLine & ErrManagement.Err, "Lỗi:", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        Else
-            If First_open Then
-                Dim msg = New frmDialog("Đã chuyển " & demQuet.ToString & " mã sang nhóm " & cmbNhom2.Text)
-            Else
-                Dim msg = New frmDialog("Đã chuyển " & demQuet.ToString & " mã sang nhóm " & cmbNhom2.Text & " một số mã bị người dùng khác xóa")
-            End If
-        End If
+                   If ErrManagement.Err <> "" Then
+                       MessageBox.Show("ERROR: Lỗi chuyển dữ liệu, qúa trình chuyển chưa hoàn thành!" & vbNewLine & ErrManagement.Err, "Lỗi:", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                   Else
+                       If First_open Then
+                           Dim msg = New frmDialog("Đã chuyển " & demQuet.ToString & " mã sang nhóm " & cmbNhom2.Text)
+                       Else
+                           Dim msg = New frmDialog("Đã chuyển " & demQuet.ToString & " mã sang nhóm " & cmbNhom2.Text & " một số mã bị người dùng khác xóa")
+                       End If
+                   End If
+               End Sub)
     End Sub
 
     ''' <summary>

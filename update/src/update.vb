@@ -4,6 +4,8 @@ Public Class update
     Dim lx() As String
     Dim launch As Boolean = False
     Dim dir As String
+    ' The update or restore thread; Timer2 does not start the app while it runs.
+    Dim worker As Thread
     Public Sub New()
 
         ' This call is required by the designer.
@@ -19,10 +21,12 @@ Public Class update
             Dim UpdateTheard As New Threading.Thread(AddressOf RunUpDate)
             UpdateTheard.IsBackground = True
             UpdateTheard.Start()
+            worker = UpdateTheard
         ElseIf System.IO.File.Exists(dir & "\updated") = True Then
             Dim UpdatedTheard As New Threading.Thread(AddressOf RunBackDate)
             UpdatedTheard.IsBackground = True
             UpdatedTheard.Start()
+            worker = UpdatedTheard
         Else
             Application.Exit()
         End If
@@ -141,11 +145,12 @@ Public Class update
     End Sub
     Dim dem As Integer
     ''' <summary>
-    ''' Timer2 ticks every 1000 ms, so after 5 ticks the app is started anyway.
+    ''' Timer2 ticks every 1000 ms, so after 5 ticks the app is started anyway, once no update or
+    ''' restore thread is still swapping files.
     ''' </summary>
     Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs) Handles Timer2.Tick
         dem += 1
-        If dem < 5 Then Exit Sub
+        If dem < 5 OrElse (worker IsNot Nothing AndAlso worker.IsAlive) Then Exit Sub
         Me.Timer2.Enabled = False
         Me.Button1.Visible = True
         Me.PictureBox1.Visible = False
