@@ -68,7 +68,8 @@ Partial Public Class frmNhapKho
 
     Private Sub runApp2()
         Do While True
-            Invoke(Sub() btnMoveAll.Enabled = False)
+            ' Set on the form's thread and only when changed, so the wait does not flood the form's queue.
+            If btnMoveAll.Enabled Then Invoke(Sub() btnMoveAll.Enabled = False)
             If Connecting._onlyOneConnect = 0 Then Exit Do
         Loop
         Invoke(Sub() btnMoveAll.Enabled = True)
